@@ -229,7 +229,7 @@ L0: :
         Dim wk2 As String
 
         Dim wkDay As Integer
-        wkDay = Day(Now)
+        wkDay = DateAndTime.Day(Now)
 
         wk2 = Format(Year(Today), "0000") & Format(Month(Today), "00") & Format(wkDay, "00") & Format(Hour(TimeOfDay), "00") & Format(Minute(TimeOfDay), "00") & Format(Second(TimeOfDay), "00")
         GetDateString = wk2

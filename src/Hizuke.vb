@@ -275,7 +275,7 @@ Module Hizuke
 
         aY = Year(aDate).ToString
         aM = Format(Month(aDate), "00")
-        aD = Format(Day(aDate), "00")
+        aD = Format(DateAndTime.Day(aDate), "00")
         aW = WeekDayStr(aDate)
 
         ' Flags -1 and 0 give the same text.

@@ -1,0 +1,18 @@
+''' <summary>J0: the menu through the form the start makes, and the rules the jobs rest on.</summary>
+Public Class StartTests
+    Inherits TestData
+
+    <Fact>
+    Public Sub MenuOpensInDemoModeWithSeededSettings()
+        Dim m As menu_frm = 生産販売管理.My.MyProject.Forms.menu_frm
+        m.Show()
+        Assert.True(gDemo)
+        Dim page As TabPage = m.Btn認証キー.Parent
+        CType(page.Parent, TabControl).SelectedTab = page
+        Assert.True(m.Btn認証キー.Visible)
+        Assert.Equal(#9/30/2019#, gZeiDate)
+        Assert.Equal(8D, gZeiOld)
+        Assert.Equal(10D, gZeiNew)
+        Assert.Equal(1, gPort)
+    End Sub
+End Class
