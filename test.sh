@@ -4,7 +4,7 @@ cd "$(dirname "$0")"
 dotnet build tests/part.Tests.vbproj -nologo -v q || exit 1
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 export MONO_IOMAP=all
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/part.Tests.dll -noshadow -parallel none > tests/result.txt 2>&1
+timeout 1800 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" tests/bin/Debug/net48/part.Tests.dll -noshadow -parallel none > tests/result.txt 2>&1
 rc=$?
 cat tests/result.txt
 line=$(grep -E "Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+" tests/result.txt | tail -1)

@@ -1,5 +1,5 @@
 Public Class DataGridView売上
-    Inherits DataGridView
+    Inherits DataGridViewMono
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
         Dim Xretu As Integer = Me.CurrentCellAddress.X
         Dim Yretu As Integer = Me.CurrentCellAddress.Y

@@ -4,7 +4,7 @@ Imports System.Data.SqlClient
 Imports System.Data.OleDb
 
 Public Class DataGridView受入
-    Inherits DataGridView
+    Inherits DataGridViewMono
 
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
 

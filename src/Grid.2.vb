@@ -1,5 +1,5 @@
 Public Class DataGridView発注
-    Inherits DataGridView
+    Inherits DataGridViewMono
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
         Dim s, C As Integer
         s = Me.CurrentCellAddress.X

@@ -221,13 +221,13 @@ Public Class 区分_frm
 
 End Class
 Public Class DataGridView区分
-    Inherits DataGridView
+    Inherits DataGridViewMono
 
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
 
         Dim k As Keys = keyData And Keys.KeyCode
         If k >= Keys.F1 AndAlso k <= Keys.F12 Then
-            区分_frm.DoFKeyEX(keyData And Keys.KeyCode)
+            CType(FindForm(), 区分_frm).DoFKeyEX(keyData And Keys.KeyCode)
         End If
         Return False
     End Function

@@ -144,7 +144,7 @@ Public Class マスター_frm
 
     Private Sub DoDelete()
         Dim crntRow As Integer = List.CurrentCellAddress.Y
-        If Confirm("削除しますか？", "いいえ", "削除", Me) = False Then Return
+        If Confirm("削除しますか？", "いいえ", "削除", Me) Then Return
         Dim aCode As Integer = S2NI(List.Item(0, crntRow).Value)
         Dim delStr As String = "DELETE FROM " & pファイル & " WHERE コード=" & aCode.ToString
         DoExe(delStr)
@@ -211,13 +211,13 @@ Public Class マスター_frm
 End Class
 
 Public Class DataGridViewマスター
-    Inherits DataGridView
+    Inherits DataGridViewMono
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
         ' Modifier bits are stripped, so Shift+F2 matches the F1 to F12 range the same way F2
         ' does.
         Dim kc As Keys = keyData And Keys.KeyCode
         If kc >= Keys.F1 AndAlso kc <= Keys.F12 Then
-            区分_frm.DoFKeyEX(keyData And &HFFFF)
+            CType(FindForm(), マスター_frm).DoFKeyEX(keyData And &HFFFF)
         End If
         Return False
     End Function

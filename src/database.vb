@@ -38,7 +38,8 @@ Module database
         Dim cmd As System.Data.Common.DbCommand
         Dim da As System.Data.Common.DbDataAdapter
         Dim ds As New DataSet
-        fac = System.Data.Common.DbProviderFactories.GetFactory("System.Data.OleDb")
+        ' Mono lists its own OleDb factory first, whatever the .config registers.
+        fac = System.Data.OleDb.OleDbFactory.Instance
         cn = fac.CreateConnection
         cn.ConnectionString = aCnStr
         cn.Open()

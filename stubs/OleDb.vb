@@ -404,7 +404,7 @@ Namespace Global.System.Data.OleDb
         Inherits DbDataAdapter
     End Class
 
-    ''' <summary>Registered under the invariant name System.Data.OleDb in the program's .config.</summary>
+    ''' <summary>The factory CnDataSetSQL takes its connection, command and data adapter from.</summary>
     Public Class OleDbFactory
         Inherits DbProviderFactory
         Public Shared ReadOnly Instance As New OleDbFactory

@@ -8,26 +8,22 @@ Public MustInherit Class TestData
     Protected ReadOnly Dir As String
     Private ReadOnly pHome As String = IO.Path.GetDirectoryName(GetType(TestData).Assembly.Location)
     Private ReadOnly pTimer As New Timer With {.Interval = 50}
-    Private ReadOnly pAnswers As New Queue(Of String())
+    Private ReadOnly pAnswers As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
+    Protected Said As New List(Of String)
 
     Protected Sub New()
         Dir = IO.Path.Combine(IO.Path.GetTempPath(), "part-test-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(Dir)
-        Using cn As New SqliteConnection("Data Source=" & IO.Path.Combine(Dir, "生産販売管理.MDB"))
-            cn.Open()
-            Using cmd As SqliteCommand = cn.CreateCommand()
-                cmd.CommandText = IO.File.ReadAllText(IO.Path.Combine(pHome, "生産販売管理.sql"))
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        Sql(IO.File.ReadAllText(IO.Path.Combine(pHome, "生産販売管理.sql")))
         IO.File.Copy(IO.Path.Combine(pHome, "お知らせ.txt"), IO.Path.Combine(Dir, "お知らせ.txt"))
         ChDir(Dir)
         AddHandler pTimer.Tick, AddressOf Answer
+        pTimer.Start()
     End Sub
 
     ''' <summary>Runs SQL on the test's data file.</summary>
     Protected Function Sql(ByVal aSQL As String) As Object
-        Using cn As New SqliteConnection("Data Source=" & IO.Path.Combine(Dir, "生産販売管理.MDB"))
+        Using cn As New SqliteConnection("Data Source=" & IO.Path.Combine(Dir, "生産販売管理.MDB") & ";Journal Mode=Wal")
             cn.Open()
             Using cmd As SqliteCommand = cn.CreateCommand()
                 cmd.CommandText = aSQL
@@ -36,20 +32,70 @@ Public MustInherit Class TestData
         End Using
     End Function
 
-    ''' <summary>The next dialog that opens (a form named aForm) gets its button aButton clicked; the
-    ''' label sMessage's text is kept in Said.</summary>
-    Protected Sub Reply(ByVal aForm As String, ByVal aButton As String)
-        pAnswers.Enqueue({aForm, aButton})
-        pTimer.Start()
+    ''' <summary>The menu as the start makes it.</summary>
+    Protected Function OpenMenu() As menu_frm
+        Dim m As menu_frm = 生産販売管理.My.MyProject.Forms.menu_frm
+        m.Show()
+        Return m
+    End Function
+
+    ''' <summary>A button clicked as a user does: on a tab page, that page is chosen first.</summary>
+    Protected Shared Sub Choose(ByVal aButton As Button)
+        Dim page As TabPage = TryCast(aButton.Parent, TabPage)
+        If page IsNot Nothing Then CType(page.Parent, TabControl).SelectedTab = page
+        aButton.PerformClick()
     End Sub
-    Protected Said As New List(Of String)
+
+    ''' <summary>Calls a member that a control keeps to itself (its event raisers, key processing).</summary>
+    Protected Shared Function Run(ByVal aObj As Object, ByVal aName As String, ParamArray args() As Object) As Object
+        Return aObj.GetType().GetMethod(aName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Invoke(aObj, args)
+    End Function
+
+    ''' <summary>A user clicks cell (aCol, aRow) of a grid, then types each text and presses Enter.</summary>
+    Protected Shared Sub TypeInGrid(ByVal list As DataGridView, ByVal aCol As Integer, ByVal aRow As Integer, ParamArray texts() As String)
+        list.Focus()
+        list.CurrentCell = list(aCol, aRow)
+        For Each t As String In texts
+            list.BeginEdit(True)
+            list.EditingControl.Text = t
+            GridKey(list, Keys.Enter)
+        Next
+    End Sub
+
+    ''' <summary>A key pressed while a grid (or its edit box) has the focus.</summary>
+    Protected Shared Sub GridKey(ByVal list As DataGridView, ByVal aKey As Keys)
+        Run(list, "ProcessCmdKey", New Message(), aKey)
+    End Sub
+
+    ''' <summary>A key pressed on aControl (with KeyPreview, the form sees it first).</summary>
+    Protected Shared Sub Press(ByVal aControl As Control, ByVal aKey As Keys)
+        Dim f As Form = aControl.FindForm()
+        Dim e As New KeyEventArgs(aKey)
+        If f IsNot Nothing AndAlso f IsNot aControl AndAlso f.KeyPreview Then Run(f, "OnKeyDown", e)
+        If Not e.Handled Then Run(aControl, "OnKeyDown", e)
+    End Sub
+
+    ''' <summary>The next dialog named aForm that opens gets its button aButton clicked; its label
+    ''' sMessage's text is kept in Said. A dialog that no test expects is closed and noted there.</summary>
+    Protected Sub Reply(ByVal aForm As String, ByVal aButton As String)
+        Reply(aForm, Sub(f) CType(f.Controls(aButton), Button).PerformClick())
+    End Sub
+
+    Protected Sub Reply(ByVal aForm As String, ByVal aAct As Action(Of Form))
+        pAnswers.Enqueue(New KeyValuePair(Of String, Action(Of Form))(aForm, aAct))
+    End Sub
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
-        If pAnswers.Count = 0 Then pTimer.Stop() : Return
         For Each f As Form In Application.OpenForms
-            If f.Name = pAnswers.Peek()(0) AndAlso f.Visible Then
-                Said.Add(f.Controls("sMessage").Text)
-                CType(f.Controls(pAnswers.Dequeue()(1)), Button).PerformClick()
+            If f.Visible AndAlso f.Modal Then
+                Dim aText As String = If(f.Controls.ContainsKey("sMessage"), f.Controls("sMessage").Text, f.Text)
+                If pAnswers.Count > 0 AndAlso f.Name = pAnswers.Peek().Key Then
+                    Said.Add(aText)
+                    pAnswers.Dequeue().Value.Invoke(f)
+                Else
+                    Said.Add("unexpected " & f.Name & ": " & aText)
+                    f.Close()
+                End If
                 Return
             End If
         Next
