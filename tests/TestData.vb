@@ -90,7 +90,7 @@ Public MustInherit Class TestData
             If f.Visible AndAlso f.Modal Then
                 Dim aText As String = If(f.Controls.ContainsKey("sMessage"), f.Controls("sMessage").Text, f.Text)
                 If pAnswers.Count > 0 AndAlso f.Name = pAnswers.Peek().Key Then
-                    Said.Add(aText)
+                    If f.Controls.ContainsKey("sMessage") Then Said.Add(aText)
                     pAnswers.Dequeue().Value.Invoke(f)
                 Else
                     Said.Add("unexpected " & f.Name & ": " & aText)
