@@ -178,7 +178,7 @@ Public Class Repo発注一覧_frm
 
             '外注コード
             If S2NI(Me.e外注.Text) <> 0 Then
-                Sql = Sql & " AND 受入=" & KFNum(Me.e外注.Text)
+                Sql = Sql & " AND 外注=" & KFNum(Me.e外注.Text)
             End If
 
             Sql = Sql & " ORDER BY 納期,伝票番号,枝 "
@@ -289,7 +289,7 @@ Public Class Repo発注一覧_frm
 
             Case "仕入先"
 
-                Help_frm.Init("仕入先", "")
+                Help_frm.Init("外注", "")
                 Help_frm.ShowDialog()
 
                 ' If the lookup is cancelled, the code box stays unchanged.
@@ -298,7 +298,7 @@ Public Class Repo発注一覧_frm
                     e外注.Text = Help_frm.receiveValue
 
                     '外注略称へセット
-                    s外注.Text = GetRyaku("仕入先", S2NI(e外注.Text))
+                    s外注.Text = GetRyaku("外注", S2NI(e外注.Text))
 
                     Btn表示.Focus()
 
