@@ -131,8 +131,8 @@ Public Class Publish
         ' Without this, quitting would prompt to save the changed workbook.
         WST.Application.displayalerts = False
         WST.Application.Quit()
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(WST)
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(EXL)
+        If System.Runtime.InteropServices.Marshal.IsComObject(WST) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(WST)
+        If System.Runtime.InteropServices.Marshal.IsComObject(EXL) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(EXL)
         EXL = Nothing
         WST = Nothing
         System.Windows.Forms.Application.DoEvents() 'メッセージ・ループ

@@ -10,13 +10,21 @@ Public MustInherit Class TestData
     Private ReadOnly pTimer As New Timer With {.Interval = 50}
     Private ReadOnly pAnswers As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
     Protected Said As New List(Of String)
+    ''' <summary>What the program wrote to standard output (the Excel stand-in's sheets).</summary>
+    Protected ReadOnly Printed As New IO.StringWriter
+    Private ReadOnly pOut As IO.TextWriter = Console.Out
 
     Protected Sub New()
         Dir = IO.Path.Combine(IO.Path.GetTempPath(), "part-test-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(Dir)
         Sql(IO.File.ReadAllText(IO.Path.Combine(pHome, "生産販売管理.sql")))
         IO.File.Copy(IO.Path.Combine(pHome, "お知らせ.txt"), IO.Path.Combine(Dir, "お知らせ.txt"))
+        IO.Directory.CreateDirectory(IO.Path.Combine(Dir, "Prt"))
+        For Each t As String In IO.Directory.GetFiles(IO.Path.Combine(pHome, "Prt"))
+            IO.File.Copy(t, IO.Path.Combine(Dir, "Prt", IO.Path.GetFileName(t)))
+        Next
         ChDir(Dir)
+        Console.SetOut(Printed)
         AddHandler pTimer.Tick, AddressOf Answer
         pTimer.Start()
     End Sub
@@ -110,5 +118,6 @@ Public MustInherit Class TestData
             If GetType(Form).IsAssignableFrom(g.FieldType) Then g.SetValue(Nothing, Nothing)
         Next
         ChDir(pHome)
+        Console.SetOut(pOut)
     End Sub
 End Class
