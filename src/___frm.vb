@@ -413,6 +413,41 @@ Public Class 発注_frm
     Private Sub PrintOut()
 
         If gPort = 1 Then If Not ShowPrinterDialog() Then Exit Sub
+        Dim cn As New OleDb.OleDbConnection
+        Dim cm As New OleDb.OleDbCommand
+        Dim dr As OleDb.OleDbDataReader
+        Dim aRow As Integer = 8
+        PrtInit("発注書")
+        PrtSetCell("Z2", "No." & KFNum(e伝票番号.Text))
+        DbCn(cn, cm)
+        cm.CommandText = "SELECT 名称 FROM 会社"
+        dr = cm.ExecuteReader
+        If dr.Read Then PrtSetCell("S3", GF(dr("名称")))
+        dr.Close()
+        ' The saved lines of this slip, one sheet row each from row 8; the header comes from the first.
+        cm.CommandText = "SELECT * FROM 発注 WHERE 伝票番号=? ORDER BY 枝"
+        cm.Parameters.AddWithValue("@伝票番号", S2NI(e伝票番号.Text))
+        dr = cm.ExecuteReader
+        While dr.Read
+            If aRow = 8 Then
+                PrtSetCell("B3", GetNamae("外注", GVI(dr("外注"))))
+                PrtSetCell("M5", DateFormat(dr("発注日"), 0))
+            End If
+            PrtSetCell("B" & aRow, GF(dr("図番")))
+            PrtSetCell("L" & aRow, GF(dr("品名")))
+            PrtSetCell("S" & aRow, GVD(dr("数量")))
+            PrtSetCell("U" & aRow, GetCombo("単位", GVI(dr("単位"))))
+            PrtSetCell("V" & aRow, GVD(dr("単価")))
+            PrtSetCell("Z" & aRow, GVD(dr("金額")))
+            PrtSetCell("AC" & aRow, DateFormat(dr("納期"), 0))
+            aRow += 1
+        End While
+        dr.Close()
+        cm.Dispose()
+        cn.Close()
+        cn.Dispose()
+        PrtPublish()
+        PrtDone()
         If gPort = 1 Then ResetDefaultPrinter()
 
     End Sub
@@ -490,7 +525,7 @@ Public Class 発注_frm
     Private Sub F2_Click(sender As System.Object, e As System.EventArgs) Handles BtnF2.Click
         DoFKey(Keys.F2)
     End Sub
-    Private Sub F9_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub F9_Click(sender As System.Object, e As System.EventArgs) Handles BtnF9.Click
         DoFKey(Keys.F9)
     End Sub
     Private Sub F10_Click(sender As System.Object, e As System.EventArgs) Handles BtnF10.Click

@@ -122,4 +122,29 @@ Public Class PrintTests
         Assert.Equal({"C", "E28"}, {s(2)("P12"), s(3)("P12")})
         Assert.True(s.All(Function(x) x("").EndsWith("請求書.xls printed")))
     End Sub
+
+    <Fact>
+    Public Sub PurchaseOrderIsSavedAndPrintedByTheF9Button()
+        Setup("0")
+        Sql("INSERT INTO 外注 (コード, 名称, 略称) VALUES (3, '鈴木鍍金', '鈴木')")
+        Sql("INSERT INTO 指図 (製番, 品名, 図番, 数量, 単位, 単価, 金額) VALUES (1, 'メッキ', 'D-1', 10, 1, 200, 2000)")
+        Choose(OpenMenu().Btn発注書)
+        Dim f As 発注_frm = g発注
+        f.e発注日.Text = "2024/10/1" : f.e外注.Text = "3"
+        TypeInGrid(f.List, 0, 0, "1")
+        f.List(7, 0).Value = "2024/10/20"
+        PrinterDialog(True)
+        f.BtnF9.PerformClick()
+        Assert.Equal(1L, Sql("SELECT COUNT(*) FROM 発注 WHERE 伝票番号=1"))
+        Dim s As Dictionary(Of String, String) = Sheets().Single()
+        Assert.Equal("Excel: 発注書.xls printed", s(""))
+        Assert.Equal({"No.1", "鈴木鍍金", "2024/10/01", "山本製作所"}, {s("Z2"), s("B3"), s("M5"), s("S3")})
+        Assert.Equal({"D-1", "メッキ", "10", "個", "200", "2000", "2024/10/20"}, {s("B8"), s("L8"), s("S8"), s("U8"), s("V8"), s("Z8"), s("AC8")})
+        Press(f, Keys.F1)
+        f.e伝票番号.Text = "1"
+        Press(f.e伝票番号, Keys.Enter)
+        PrinterDialog(True)
+        Press(f, Keys.F9)
+        Assert.Equal(2, Sheets().Count)
+    End Sub
 End Class
