@@ -1,12 +1,20 @@
 ''' <summary>
-''' The entry grids' base, for Mono. In .NET the keys typed in a cell's edit box stay in the box,
-''' but Enter, Up and Down go to the grid's ProcessDataGridViewKey with the cell's value already
-''' stored and the current cell kept on a new row just committed. Mono passes every key to
-''' ProcessDataGridViewKey, ends the edit before storing the value and moves to the next new row.
+''' The entry grids' base, for Mono. In .NET a grid that gets the focus makes its first cell
+''' current, the keys typed in a cell's edit box stay in the box, and Enter, Up and Down there go to
+''' the grid's ProcessDataGridViewKey with the cell's value stored; F1-F12 go to ProcessDialogKey.
+''' Mono makes no cell current, passes every key to ProcessDataGridViewKey, ends an edit before
+''' storing its value, stores the new row's values only after the edit and takes F1-F12 as input
+''' keys. This does as .NET does.
 ''' </summary>
 Public Class DataGridViewMono
     Inherits DataGridView
 
+    Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+        If CurrentCell Is Nothing And RowCount > 0 Then CurrentCell = Me(0, 0)
+        MyBase.OnEnter(e)
+    End Sub
+
+    ''' <summary>Editing the new row edits a row added in its place, as .NET does.</summary>
     Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
         If Rows(e.RowIndex).IsNewRow Then
             e.Cancel = True

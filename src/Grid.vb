@@ -61,8 +61,6 @@ Module Grid
     Public Sub LSTMakeHeader(ByVal aForm As Form, ByVal aList As DataGridView)
         Dim i As Integer
         pForm = aForm
-        ' Mono does not make the first cell current when the grid gets focus, as .NET does.
-        AddHandler aList.Enter, Sub() If aList.CurrentCell Is Nothing And aList.RowCount > 0 Then aList.CurrentCell = aList(0, 0)
         aList.ColumnCount = dCntLST
         For i = 0 To dCntLST - 1
             aList.Columns(i).HeaderText = DTLST(i).rLbl

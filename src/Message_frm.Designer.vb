@@ -18,7 +18,6 @@ Partial Class Message_frm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.sMessage = New System.Windows.Forms.Label
-
         Me.SuspendLayout()
         '
         'sMessage
@@ -29,14 +28,12 @@ Partial Class Message_frm
         Me.sMessage.Size = New System.Drawing.Size(19, 19)
         Me.sMessage.TabIndex = 4
         Me.sMessage.Text = "."
-
         '
         'Message_frm
         '
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(560, 156)
-
         Me.Controls.Add(Me.sMessage)
         Me.Font = New System.Drawing.Font("HGｺﾞｼｯｸM", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
@@ -50,5 +47,4 @@ Partial Class Message_frm
 
     End Sub
     Friend WithEvents sMessage As System.Windows.Forms.Label
-
 End Class
