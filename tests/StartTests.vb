@@ -4,8 +4,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub MenuOpensInDemoModeWithSeededSettings()
-        Dim m As menu_frm = 生産販売管理.My.MyProject.Forms.menu_frm
-        m.Show()
+        Dim m As menu_frm = OpenMenu()
         Assert.True(gDemo)
         Dim page As TabPage = m.Btn認証キー.Parent
         CType(page.Parent, TabControl).SelectedTab = page

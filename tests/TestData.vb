@@ -42,7 +42,9 @@ Public MustInherit Class TestData
 
     ''' <summary>The menu as the start makes it.</summary>
     Protected Function OpenMenu() As menu_frm
-        Dim m As menu_frm = 生産販売管理.My.MyProject.Forms.menu_frm
+        Dim app As New 生産販売管理.My.MyApplication
+        Run(app, "OnCreateMainForm")
+        Dim m As menu_frm = app.GetType().GetProperty("MainForm", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(app)
         m.Show()
         Return m
     End Function
