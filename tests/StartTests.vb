@@ -1,4 +1,4 @@
-''' <summary>J0: the menu through the form the start makes, and the rules the jobs rest on.</summary>
+''' <summary>J0: the menu that the start class makes, in demo mode with the seeded settings.</summary>
 Public Class StartTests
     Inherits TestData
 
