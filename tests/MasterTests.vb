@@ -119,9 +119,14 @@ Public Class MasterTests
         GridKey(f.List, Keys.F9)
         Assert.Equal("NC", f.List(2, 1).Value)
 
+        Sql("INSERT INTO 作業者 (コード, 名称) VALUES (3, '鈴木')")
         Choose(m.Btn作業者)
-        TypeInGrid(f.List, 0, 0, "1", "ｻﾄｳ", "佐藤")
-        Assert.Equal("佐藤", Sql("SELECT group_concat(名称) FROM 作業者"))
+        Assert.Same(f, gマスター)
+        Assert.Equal("作業者マスター", f.sTitle.Text)
+        Assert.Equal("鈴木", f.List(2, 0).Value)
+        f.List.DrawToBitmap(New Drawing.Bitmap(f.List.Width, f.List.Height), New Drawing.Rectangle(0, 0, f.List.Width, f.List.Height))
+        TypeInGrid(f.List, 0, 1, "1", "ｻﾄｳ", "佐藤")
+        Assert.Equal("鈴木,佐藤", Sql("SELECT group_concat(名称) FROM 作業者"))
         Assert.Equal("旋盤,NC", Sql("SELECT group_concat(名称) FROM 機械"))
     End Sub
 
