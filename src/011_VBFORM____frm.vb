@@ -212,7 +212,11 @@ Public Class 受入_frm
 
     Private Function CheckValue(ByVal aStr As String) As Boolean
         Select Case aStr
+            Case "伝票番号" : If S2NI(e伝票番号.Text) = 0 Then Return True
+            Case "発注日" : If Not IsValidDate(e受入日.Text) Then Return True
+            Case "外注" : If S2NI(e外注.Text) = 0 Then Return True
         End Select
+        Return False
     End Function
 
     Private Function Register() As Boolean

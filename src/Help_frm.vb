@@ -7,6 +7,7 @@ Public Class Help_frm
     Public Sub Init(ByVal aState As String, ByVal aSub As String)
         pState = aState
         pSub = aSub
+        receiveFlg = False
         eカナ.Text = ""
         Display()
     End Sub

@@ -232,6 +232,10 @@ Public Class Repo請求書_frm
         DoFKey(Keys.F10)
     End Sub
 
+    Private Sub F6得意先_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles F6得意先.Click
+        DoHelp("得意先")
+    End Sub
+
     Private Sub Repo請求書_frm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         g請求書 = Nothing
     End Sub

@@ -101,6 +101,9 @@ Public Class 単価チェック_frm
     End Sub
     Private Sub DoFKey(e As Integer)
     End Sub
+    Private Sub F6得意先_Click(sender As System.Object, e As System.EventArgs) Handles F6得意先.Click
+        DoHelp("得意先")
+    End Sub
     Private Sub BtnOK_Click(sender As System.Object, e As System.EventArgs) Handles BtnOK.Click
         Dim cn As New OleDbConnection
         Dim cm As New OleDbCommand

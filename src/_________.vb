@@ -244,6 +244,12 @@ Public Class 売上_frm
     Private Function CheckValue(ByVal aStr As String) As Boolean
         Dim wkStr As String = aStr
 
+        Select Case wkStr
+            Case "伝票番号" : If S2NI(e伝票番号.Text) = 0 Then Return True
+            Case "納入日" : If Not IsValidDate(e納入日.Text) Then Return True
+            Case "得意先" : If S2NI(e得意先.Text) = 0 Then Return True
+        End Select
+        Return False
     End Function
 
     Private Function Register() As Boolean

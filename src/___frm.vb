@@ -237,7 +237,12 @@ Public Class 発注_frm
     End Sub
     '//入力端末チェック
     Private Function CheckValue(aStr As String) As Boolean
-
+        Select Case aStr
+            Case "伝票番号" : If S2NI(e伝票番号.Text) = 0 Then Return True
+            Case "発注日" : If Not IsValidDate(e発注日.Text) Then Return True
+            Case "外注" : If S2NI(e外注.Text) = 0 Then Return True
+        End Select
+        Return False
     End Function
     '//登録
     Private Function Register() As Boolean

@@ -172,6 +172,34 @@ Public Class EntryTests
     End Sub
 
     <Fact>
+    Public Sub SlipsWithoutCustomerOrDateAreRefusedAndNothingIsSaved()
+        Dim m As menu_frm = OpenMenu()
+        Choose(m.Btn売上)
+        g売上.List(1, 0).Value = "シャフト"
+        Reply("Alert_frm", "BtnOK")
+        g売上.BtnF10.PerformClick()
+        g売上.e得意先.Text = "1" : g売上.e納入日.Text = ""
+        Reply("Alert_frm", "BtnOK")
+        g売上.BtnF10.PerformClick()
+        Choose(m.Btn発注書)
+        g発注.List(1, 0).Value = "メッキ"
+        Reply("Alert_frm", "BtnOK")
+        g発注.BtnF10.PerformClick()
+        g発注.e外注.Text = "3" : g発注.e発注日.Text = ""
+        Reply("Alert_frm", "BtnOK")
+        g発注.BtnF10.PerformClick()
+        Choose(m.Btn受入)
+        g受入.List(3, 0).Value = "メッキ"
+        Reply("Alert_frm", "BtnOK")
+        g受入.BtnF10.PerformClick()
+        g受入.e外注.Text = "3" : g受入.e受入日.Text = ""
+        Reply("Alert_frm", "BtnOK")
+        g受入.BtnF10.PerformClick()
+        Assert.Equal({"得意先が正しくありません。", "納入日が正しくありません。", "外注が正しくありません。", "発注日が正しくありません。", "外注が正しくありません。", "発注日が正しくありません。"}, Said)
+        Assert.Equal(0L, Sql("SELECT (SELECT COUNT(*) FROM 売上) + (SELECT COUNT(*) FROM 発注) + (SELECT COUNT(*) FROM 受入)"))
+    End Sub
+
+    <Fact>
     Public Sub DailyReportShowsNamesAndSavesHours()
         Order(5, 1)
         Sql("INSERT INTO 作業者 (コード, 名称) VALUES (2, '佐藤')")

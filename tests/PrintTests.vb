@@ -124,6 +124,27 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub InvoiceOfTheCustomerPickedByTheF6Button()
+        Setup("0")
+        Sql("UPDATE 得意先 SET カナ=コード")
+        Sql("INSERT INTO 売上 (伝票番号, 枝, 納入日, 得意先, 品名, 金額, 年度, 月度) VALUES (1, 1, '2019-10-05 00:00:00', 1, 'A', 1000, 2019, 10), (2, 1, '2019-10-06 00:00:00', 2, 'C', 500, 2019, 10)")
+        Choose(OpenMenu().Btn請求書)
+        Dim f As Repo請求書_frm = g請求書
+        f.e締日.Text = "20" : f.e年度.Text = "2019" : f.e月度.Text = "10"
+        Reply("Help_frm", Sub(h)
+                              Dim list As DataGridView = h.Controls("List")
+                              list.CurrentCell = list(0, 1)
+                              Run(list, "OnClick", EventArgs.Empty)
+                          End Sub)
+        f.F6得意先.PerformClick()
+        Assert.Equal("2", f.e得意先.Text)
+        Assert.Equal("鈴木", f.s得意先.Text)
+        PrinterDialog(True)
+        f.BtnF10.PerformClick()
+        Assert.Equal({"C", "C"}, Sheets().Select(Function(x) x("P12")).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub PurchaseOrderIsSavedAndPrintedByTheF9Button()
         Setup("0")
         Sql("INSERT INTO 外注 (コード, 名称, 略称) VALUES (3, '鈴木鍍金', '鈴木')")

@@ -65,6 +65,26 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub PriceCheckF6ButtonPicksTheCustomerAndALookupClosedWithoutAPickKeepsTheBox()
+        Customers()
+        Sql("UPDATE 得意先 SET カナ=コード")
+        Choose(OpenMenu().Btn単価チェック)
+        Dim f As 単価チェック_frm = g単価チェック
+        Reply("Help_frm", Sub(h)
+                              Dim list As DataGridView = h.Controls("List")
+                              list.CurrentCell = list(0, 1)
+                              Run(list, "OnClick", EventArgs.Empty)
+                          End Sub)
+        f.F6得意先.PerformClick()
+        Assert.Equal("2", f.e得意先.Text)
+        Assert.Equal("鈴木", f.s得意先.Text)
+        f.e得意先.Text = "1"
+        Reply("Help_frm", Sub(h) h.Close())
+        f.F6得意先.PerformClick()
+        Assert.Equal("1", f.e得意先.Text)
+    End Sub
+
+    <Fact>
     Public Sub PurchaseListFiltersBySubcontractorAndRemaining()
         Sql("INSERT INTO 外注 (コード, 名称, 略称) VALUES (3, '鈴木鍍金', '鈴木'), (4, '田中熱処理', '田中')")
         Sql("INSERT INTO 発注 (伝票番号, 枝, 発注日, 外注, 品名, 数量, 受入済) VALUES (1, 1, '2024-10-01 00:00:00', 3, 'メッキ', 10, 10), (1, 2, '2024-10-01 00:00:00', 3, '研磨', 5, 0), (2, 1, '2024-10-02 00:00:00', 4, '焼入', 8, 3)")
