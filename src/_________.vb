@@ -322,6 +322,16 @@ Public Class 売上_frm
 
         Next
 
+        ' The slip's lines past the last one written (left by 行削除) are removed.
+        Dim cn As New OleDbConnection
+        Dim cm As New OleDbCommand
+        Call DbCn(cn, cm)
+        cm.CommandText = "DELETE FROM 売上 WHERE 伝票番号=? AND 枝>=?"
+        cm.Parameters.AddWithValue("@伝票番号", S2NI(e伝票番号.Text))
+        cm.Parameters.AddWithValue("@枝", ii)
+        cm.ExecuteNonQuery()
+        cn.Close()
+
         ' Remembered as the default date for the next new slip.
         p日付 = CalcDate(e納入日)
 

@@ -344,6 +344,16 @@ Public Class 発注_frm
             End If
         Next
 
+        ' The slip's lines past the last one written (left by 行削除) are removed.
+        Dim cn As New OleDb.OleDbConnection
+        Dim cm As New OleDb.OleDbCommand
+        DbCn(cn, cm)
+        cm.CommandText = "DELETE FROM 発注 WHERE 伝票番号=? AND 枝>=?"
+        cm.Parameters.AddWithValue("@伝票番号", S2NI(e伝票番号.Text))
+        cm.Parameters.AddWithValue("@枝", i)
+        cm.ExecuteNonQuery()
+        cn.Close()
+
         ' The saved date becomes the default date for the next cleared form.
         p日付 = CalcDate(e発注日)
         Return True

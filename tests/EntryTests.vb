@@ -199,6 +199,36 @@ Public Class EntryTests
         Assert.Equal(0L, Sql("SELECT (SELECT COUNT(*) FROM 売上) + (SELECT COUNT(*) FROM 発注) + (SELECT COUNT(*) FROM 受入)"))
     End Sub
 
+    ''' <summary>Slip 1 shown, its second line deleted, saved, then shown again: lines A and C and the entry row.</summary>
+    Private Sub DeleteLine2AndSave(ByVal aNo As TextBox, ByVal aList As DataGridView, ByVal aDel As Button, ByVal aSave As Button, ByVal a品名 As Integer)
+        aNo.Text = "1"
+        Press(aNo, Keys.Enter)
+        aList.CurrentCell = aList(0, 1)
+        Reply("Confirm_frm", "Btn2")
+        aDel.PerformClick()
+        aSave.PerformClick()
+        aNo.Text = "1"
+        Press(aNo, Keys.Enter)
+        Assert.Equal({"A", "C"}, {aList(a品名, 0).Value, aList(a品名, 1).Value})
+        Assert.Equal(3, aList.RowCount)
+    End Sub
+
+    <Fact>
+    Public Sub SlipsSavedAfterALineDeleteHoldOnlyTheLinesShown()
+        Customer(1, "山田工業", 20)
+        For Each t As String In {"売上 (伝票番号, 枝, 得意先, 納入日", "発注 (伝票番号, 枝, 外注, 発注日", "受入 (伝票番号, 枝, 外注, 受入日"}
+            Sql("INSERT INTO " & t & ", 品名) VALUES (1, 1, 1, '2024-12-25 00:00:00', 'A'), (1, 2, 1, '2024-12-25 00:00:00', 'B'), (1, 3, 1, '2024-12-25 00:00:00', 'C')")
+        Next
+        Dim m As menu_frm = OpenMenu()
+        Choose(m.Btn売上)
+        DeleteLine2AndSave(g売上.e伝票番号, g売上.List, g売上.BtnDel, g売上.BtnF10, 1)
+        Choose(m.Btn発注書)
+        DeleteLine2AndSave(g発注.e伝票番号, g発注.List, g発注.BtnDel, g発注.BtnF10, 1)
+        Choose(m.Btn受入)
+        DeleteLine2AndSave(g受入.e伝票番号, g受入.List, g受入.BtnDel, g受入.BtnF10, 3)
+        Assert.Equal("1A,2C|1A,2C|1A,2C", Sql("SELECT (SELECT group_concat(枝 || 品名) FROM 売上) || '|' || (SELECT group_concat(枝 || 品名) FROM 発注) || '|' || (SELECT group_concat(枝 || 品名) FROM 受入)"))
+    End Sub
+
     <Fact>
     Public Sub DailyReportShowsNamesAndSavesHours()
         Order(5, 1)
