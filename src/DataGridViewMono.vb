@@ -29,7 +29,7 @@ Public Class DataGridViewMono
     ''' <summary>A column added while the new row is current gets its cell in the new row too, as
     ''' in .NET; Mono skips that row, and then cannot paint it.</summary>
     Protected Overrides Sub OnColumnAdded(ByVal e As DataGridViewColumnEventArgs)
-        If NewRowIndex >= 0 AndAlso Rows(NewRowIndex).Cells.Count < ColumnCount Then Rows(NewRowIndex).Cells.Insert(e.Column.Index, e.Column.CellTemplate.Clone())
+        If NewRowIndex >= 0 Then Rows(NewRowIndex).Cells.Insert(e.Column.Index, e.Column.CellTemplate.Clone())
         MyBase.OnColumnAdded(e)
     End Sub
 

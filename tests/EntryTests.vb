@@ -31,11 +31,7 @@ Public Class EntryTests
         Assert.Equal("2024/09/02", f.e受注日.Text)
         Assert.Equal(1L, Sql("SELECT COUNT(*) FROM 指図 WHERE 製番=1 AND 得意先=1 AND 品名='シャフト' AND 数量=12 AND 単位=2 AND 金額=18000 AND 納期='2024-09-30 00:00:00' AND 受注日='2024-09-02 00:00:00'"))
 
-        Reply("Help_frm", Sub(h)
-                              Dim list As DataGridView = h.Controls("List")
-                              list.CurrentCell = list(0, 0)
-                              Run(list, "OnClick", EventArgs.Empty)
-                          End Sub)
+        PickInLookup(0)
         Press(f.e得意先, Keys.F6)
         Assert.Equal("1", f.e得意先.Text)
         f.e品名.Text = "ピン"

@@ -131,11 +131,7 @@ Public Class PrintTests
         Choose(OpenMenu().Btn請求書)
         Dim f As Repo請求書_frm = g請求書
         f.e締日.Text = "20" : f.e年度.Text = "2019" : f.e月度.Text = "10"
-        Reply("Help_frm", Sub(h)
-                              Dim list As DataGridView = h.Controls("List")
-                              list.CurrentCell = list(0, 1)
-                              Run(list, "OnClick", EventArgs.Empty)
-                          End Sub)
+        PickInLookup(1)
         f.F6得意先.PerformClick()
         Assert.Equal("2", f.e得意先.Text)
         Assert.Equal("鈴木", f.s得意先.Text)

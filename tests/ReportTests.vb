@@ -70,11 +70,7 @@ Public Class ReportTests
         Sql("UPDATE 得意先 SET カナ=コード")
         Choose(OpenMenu().Btn単価チェック)
         Dim f As 単価チェック_frm = g単価チェック
-        Reply("Help_frm", Sub(h)
-                              Dim list As DataGridView = h.Controls("List")
-                              list.CurrentCell = list(0, 1)
-                              Run(list, "OnClick", EventArgs.Empty)
-                          End Sub)
+        PickInLookup(1)
         f.F6得意先.PerformClick()
         Assert.Equal("2", f.e得意先.Text)
         Assert.Equal("鈴木", f.s得意先.Text)

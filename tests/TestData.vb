@@ -95,6 +95,15 @@ Public MustInherit Class TestData
         pAnswers.Enqueue(New KeyValuePair(Of String, Action(Of Form))(aForm, aAct))
     End Sub
 
+    ''' <summary>The next 検索 lookup that opens gets its row aRow clicked.</summary>
+    Protected Sub PickInLookup(ByVal aRow As Integer)
+        Reply("Help_frm", Sub(h)
+                              Dim list As DataGridView = h.Controls("List")
+                              list.CurrentCell = list(0, aRow)
+                              Run(list, "OnClick", EventArgs.Empty)
+                          End Sub)
+    End Sub
+
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms
             If f.Visible AndAlso f.Modal Then
