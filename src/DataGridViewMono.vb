@@ -26,8 +26,8 @@ Public Class DataGridViewMono
         MyBase.OnCellBeginEdit(e)
     End Sub
 
-    ''' <summary>A column added while the new row is current gets its cell in the new row too, as
-    ''' in .NET; Mono skips that row, and then cannot paint it.</summary>
+    ''' <summary>Each column added gets its cell in the new row too, as in .NET; Mono leaves that row
+    ''' out, and cannot paint it while it is the current row (it rebuilds it only when not).</summary>
     Protected Overrides Sub OnColumnAdded(ByVal e As DataGridViewColumnEventArgs)
         If NewRowIndex >= 0 Then Rows(NewRowIndex).Cells.Insert(e.Column.Index, e.Column.CellTemplate.Clone())
         MyBase.OnColumnAdded(e)
