@@ -252,9 +252,18 @@ Public Class 受入_frm
             Return False
         End If
 
+        ' The slip's saved lines are removed first (the loop writes each line shown again), so
+        ' a line left by 行削除 or moved up one 枝 is not summed by Update受入済 below.
+        Dim cn As New OleDb.OleDbConnection
+        Dim cm As New OleDb.OleDbCommand
+        DbCn(cn, cm)
+        cm.CommandText = "DELETE FROM 受入 WHERE 伝票番号=?"
+        cm.Parameters.AddWithValue("@伝票番号", S2NI(e伝票番号.Text))
+        cm.ExecuteNonQuery()
+        cn.Close()
+
         ' 行ＬＯＯＰ
         Dim r As Integer
-        Dim last As Integer = 0
         For r = 0 To List.RowCount - 1
 
             ' Rows whose 品名 column is empty are skipped, including the blank row that Display and
@@ -298,21 +307,10 @@ Public Class 受入_frm
                 ' quantity, so saving the same slip twice does not double-count. For example, rows
                 ' of 3 and 5 against order 12, branch 1, set 受入済 to 8.
                 Update受入済(i, j)
-                last = r + 1
 
             End If
 
         Next r
-
-        ' The slip's lines past the last one written (left by 行削除) are removed.
-        Dim cn As New OleDb.OleDbConnection
-        Dim cm As New OleDb.OleDbCommand
-        DbCn(cn, cm)
-        cm.CommandText = "DELETE FROM 受入 WHERE 伝票番号=? AND 枝>?"
-        cm.Parameters.AddWithValue("@伝票番号", S2NI(e伝票番号.Text))
-        cm.Parameters.AddWithValue("@枝", last)
-        cm.ExecuteNonQuery()
-        cn.Close()
 
         p日付 = CalcDate(Me.e受入日)
 

@@ -276,6 +276,16 @@ Public Class 売上_frm
         ' 年度・月度の整理
         Call Get年月度(S2NI(e得意先.Text), CalcDate(e納入日), nen, getu)
 
+        ' The slip's saved lines are removed first (the loop writes each line shown again), so
+        ' a line left by 行削除 or moved up one 枝 is not summed by Update納入済 below.
+        Dim cn As New OleDbConnection
+        Dim cm As New OleDbCommand
+        Call DbCn(cn, cm)
+        cm.CommandText = "DELETE FROM 売上 WHERE 伝票番号=?"
+        cm.Parameters.AddWithValue("@伝票番号", S2NI(e伝票番号.Text))
+        cm.ExecuteNonQuery()
+        cn.Close()
+
         '
         ' データの書き込み
 
@@ -321,16 +331,6 @@ Public Class 売上_frm
             End If
 
         Next
-
-        ' The slip's lines past the last one written (left by 行削除) are removed.
-        Dim cn As New OleDbConnection
-        Dim cm As New OleDbCommand
-        Call DbCn(cn, cm)
-        cm.CommandText = "DELETE FROM 売上 WHERE 伝票番号=? AND 枝>=?"
-        cm.Parameters.AddWithValue("@伝票番号", S2NI(e伝票番号.Text))
-        cm.Parameters.AddWithValue("@枝", ii)
-        cm.ExecuteNonQuery()
-        cn.Close()
 
         ' Remembered as the default date for the next new slip.
         p日付 = CalcDate(e納入日)

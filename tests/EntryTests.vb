@@ -215,6 +215,10 @@ Public Class EntryTests
         For Each t As String In {"売上 (伝票番号, 枝, 得意先, 納入日", "発注 (伝票番号, 枝, 外注, 発注日", "受入 (伝票番号, 枝, 外注, 受入日"}
             Sql("INSERT INTO " & t & ", 品名) VALUES (1, 1, 1, '2024-12-25 00:00:00', 'A'), (1, 2, 1, '2024-12-25 00:00:00', 'B'), (1, 3, 1, '2024-12-25 00:00:00', 'C')")
         Next
+        ' Slip 1's lines are 製番 1, 2, 3 and 発注 7-1, 7-1, 7-2 of 2, 4 and 6; slip 2 shares 製番 3 and 発注 7-2.
+        Order(1, 10) : Order(2, 10) : Order(3, 10)
+        Sql("UPDATE 売上 SET 製番=枝, 数量=枝*2; UPDATE 受入 SET 発注伝票番号=7, 発注伝票枝=(枝+1)/2, 数量=枝*2; INSERT INTO 発注 (伝票番号, 枝) VALUES (7, 1), (7, 2); " &
+            "INSERT INTO 売上 (伝票番号, 枝, 製番, 品名, 数量) VALUES (2, 1, 3, 'D', 1); INSERT INTO 受入 (伝票番号, 枝, 発注伝票番号, 発注伝票枝, 品名, 数量) VALUES (2, 1, 7, 2, 'D', 1)")
         Dim m As menu_frm = OpenMenu()
         Choose(m.Btn売上)
         DeleteLine2AndSave(g売上.e伝票番号, g売上.List, g売上.BtnDel, g売上.BtnF10, 1)
@@ -222,7 +226,12 @@ Public Class EntryTests
         DeleteLine2AndSave(g発注.e伝票番号, g発注.List, g発注.BtnDel, g発注.BtnF10, 1)
         Choose(m.Btn受入)
         DeleteLine2AndSave(g受入.e伝票番号, g受入.List, g受入.BtnDel, g受入.BtnF10, 3)
-        Assert.Equal("1A,2C|1A,2C|1A,2C", Sql("SELECT (SELECT group_concat(枝 || 品名) FROM 売上) || '|' || (SELECT group_concat(枝 || 品名) FROM 発注) || '|' || (SELECT group_concat(枝 || 品名) FROM 受入)"))
+        Assert.Equal("1A,2C|1A,2C|1A,2C", Sql("SELECT (SELECT group_concat(枝 || 品名) FROM 売上 WHERE 伝票番号=1) || '|' || (SELECT group_concat(枝 || 品名) FROM 発注 WHERE 伝票番号=1) || '|' || (SELECT group_concat(枝 || 品名) FROM 受入 WHERE 伝票番号=1)"))
+        ' Each line written counts its saved rows once (2, and 6 + 1), also when the slip is saved again.
+        Dim counts As String = "SELECT (SELECT group_concat(CAST(納入済 AS INTEGER)) FROM 指図 WHERE 製番<>2) || '|' || (SELECT group_concat(CAST(受入済 AS INTEGER)) FROM 発注 WHERE 伝票番号=7)"
+        Assert.Equal("2,7|2,7", Sql(counts))
+        g売上.BtnF10.PerformClick() : g受入.BtnF10.PerformClick()
+        Assert.Equal("2,7|2,7", Sql(counts))
     End Sub
 
     <Fact>
