@@ -253,7 +253,9 @@ Public Class 受入_frm
         End If
 
         ' The slip's saved lines are removed first (the loop writes each line shown again), so
-        ' a line left by 行削除 or moved up one 枝 is not summed by Update受入済 below.
+        ' a line left by 行削除 or moved up one 枝 is not summed by Update受入済 below. The order
+        ' lines they were counted in are recounted after the loop.
+        Dim saved As List(Of Integer()) = Get発注行()
         Dim cn As New OleDb.OleDbConnection
         Dim cm As New OleDb.OleDbCommand
         DbCn(cn, cm)
@@ -311,6 +313,9 @@ Public Class 受入_frm
             End If
 
         Next r
+        For Each o As Integer() In saved
+            Update受入済(o(0), o(1))
+        Next
 
         p日付 = CalcDate(Me.e受入日)
 
@@ -356,6 +361,25 @@ Public Class 受入_frm
         DoExe(sel)
     End Sub
 
+    ' The order lines (発注伝票番号, 発注伝票枝) of the slip's saved rows.
+    Private Function Get発注行() As List(Of Integer())
+        Dim lines As New List(Of Integer())
+        Dim cn As New OleDb.OleDbConnection
+        Dim cm As New OleDb.OleDbCommand
+        DbCn(cn, cm)
+        cm.CommandText = "SELECT 発注伝票番号, 発注伝票枝 FROM 受入 WHERE 伝票番号=?"
+        cm.Parameters.AddWithValue("@伝票番号", S2NI(e伝票番号.Text))
+        Dim dr As OleDb.OleDbDataReader = cm.ExecuteReader()
+        While dr.Read
+            lines.Add({GVI(dr.Item("発注伝票番号")), GVI(dr.Item("発注伝票枝"))})
+        End While
+        dr.Close()
+        cm.Dispose()
+        cn.Close()
+        cn.Dispose()
+        Return lines
+    End Function
+
     Private Function GetNewCode() As Integer
         Dim cn As New OleDb.OleDbConnection
         Dim cm As New OleDb.OleDbCommand
@@ -394,15 +418,19 @@ Public Class 受入_frm
 
     Private Sub DoDelete()
         ' When Confirm returns True nothing is deleted. Otherwise every line of the slip is
-        ' removed from 受入.
+        ' removed from 受入, and the order lines they were counted in are recounted.
         If Confirm("削除しますか？", "いいえ", "削除", Me) Then
             Exit Sub
         End If
 
         Dim rNO As Integer = S2NI(e伝票番号.Text)
         Dim rStr As String
+        Dim saved As List(Of Integer()) = Get発注行()
         rStr = "DELETE FROM 受入 WHERE 伝票番号=" & rNO.ToString
         DoExe(rStr)
+        For Each o As Integer() In saved
+            Update受入済(o(0), o(1))
+        Next
 
         ' 画面初期化
         System.Threading.Thread.Sleep(500)

@@ -61,10 +61,10 @@ Public Class DataGridView売上
     Private Sub DispFrom指図(ByVal y As Integer)
         Dim dbcn As New OleDb.OleDbConnection
         Dim dbcm As New OleDb.OleDbCommand
-        database.DbCn(dbcn, dbcm)
         ' Rows whose item name is already set are left alone, so details already entered are never
         ' overwritten.
         If Me.Item(1, y).Value <> "" Then Exit Sub
+        database.DbCn(dbcn, dbcm)
         Dim sei As Integer = Utility.S2NI(Me.Item(0, y).Value)
         Dim sql As String = "SELECT * FROM 指図 WHERE 製番=" + sei.ToString
         dbcm.CommandText = sql

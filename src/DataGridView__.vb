@@ -76,7 +76,6 @@ Public Class DataGridView受入
         Dim stSQL As String
         Dim cn As New System.Data.OleDb.OleDbConnection
         Dim cm As New System.Data.OleDb.OleDbCommand
-        Call DbCn(cn, cm)
 
         Dim dr As System.Data.OleDb.OleDbDataReader
         Dim iDENNO As Integer
@@ -84,13 +83,14 @@ Public Class DataGridView受入
 
         ' Rows whose job number is already filled are left as they are, so typed values are not
         ' overwritten.
-        If Me(2, y).Value <> "" Then
+        If CStr(Me(2, y).Value) <> "" Then
             Exit Sub
         End If
+        Call DbCn(cn, cm)
 
-        ' A non-numeric slip or line number makes CInt throw.
-        iDENNO = CInt(Me(0, y).Value)
-        iEDA = CInt(Me(1, y).Value)
+        ' An empty or non-numeric slip or line number reads as 0, which no order line has.
+        iDENNO = S2NI(Me(0, y).Value)
+        iEDA = S2NI(Me(1, y).Value)
 
         stSQL = "SELECT * FROM 発注 " & _
              " WHERE 伝票番号=" & iDENNO.ToString & " AND " & _

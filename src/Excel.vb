@@ -44,7 +44,7 @@ Module Excel
         Else
             EXL.worksheets("Sheet1").Range(aPosSum).NumberFormat = "##,###,###"
         End If
-        EXL.worksheets("Sheet1").Range(aPosSum).Formula = "=SUM(" & aPosFrom & ":" & aPosTo
+        EXL.worksheets("Sheet1").Range(aPosSum).Formula = "=SUM(" & aPosFrom & ":" & aPosTo & ")"
     End Sub
 
 
@@ -83,7 +83,7 @@ Module Excel
 
     Public Sub PrtSetAlign(ByVal aPos As String, ByVal aVal As Integer)
 
-        EXL.worksheets("Sheet1").Range(aPos).Align = aVal
+        EXL.worksheets("Sheet1").Range(aPos).HorizontalAlignment = aVal
 
     End Sub
 

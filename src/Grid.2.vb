@@ -59,13 +59,13 @@ Public Class DataGridView発注
 
         Dim cn As New OleDb.OleDbConnection
         Dim cm As New OleDb.OleDbCommand
-        DbCn(cn, cm)
 
         ' Only rows with an empty item are filled, so a row that was already looked up keeps its
         ' values.
         If Me(1, y).Value <> "" Then
             Exit Sub
         End If
+        DbCn(cn, cm)
 
         Dim sno As Integer = S2NI(Me(0, y).Value)
 

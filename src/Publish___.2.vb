@@ -62,11 +62,11 @@ Public Class Publish納品書
     ' Customer and delivery date come from the first 売上 row of the slip.
     If dR.Read Then
       Call PSC("B3", sp.Get得意先名称(GVI(dR.Item("得意先"))))
-      Call PSC("M5", dR.Item("納入日"))
+      Call PSC("M5", DateFormat(dR.Item("納入日"), 0))
       Call PSC("B22", sp.Get得意先名称(GVI(dR.Item("得意先"))))
-      Call PSC("M24", dR.Item("納入日"))
+      Call PSC("M24", DateFormat(dR.Item("納入日"), 0))
       Call PSC("B41", sp.Get得意先名称(GVI(dR.Item("得意先"))))
-      Call PSC("M43", dR.Item("納入日"))
+      Call PSC("M43", DateFormat(dR.Item("納入日"), 0))
     End If
 
     dR.Close()

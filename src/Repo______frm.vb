@@ -362,6 +362,7 @@ Public Class Repo原価集計表_frm
         dbConn.Dispose()
         ' Subcontract margin is filled in only for jobs without daily-report hours. Jobs with
         ' hours keep the 0 inserted in DoAction, so columns 13 and 14 show blank or zero for them.
+        ' A job whose amount is zero keeps no percentage, as in the customer total.
         If Not bHas日報 Then
             sSQL = "UPDATE Temp原価  " _
             & "SET 外注粗=金額-外注  " _
@@ -370,7 +371,7 @@ Public Class Repo原価集計表_frm
 
             sSQL = "UPDATE Temp原価  " _
             & "SET 外注粗p=外注粗 / 金額 * 100 " _
-            & "WHERE 製番=" & a製番.ToString
+            & "WHERE 製番=" & a製番.ToString & " AND 金額<>0"
             DoExe(sSQL)
         End If
 

@@ -101,8 +101,8 @@ Public Class 区分_frm
             ' still be the edited row when CellEndEdit fires.
             Dim i As Integer = .CurrentCellAddress.Y
             myNo = 0
-            ' DoDelete sets this flag just before removing a row, so the next save is skipped once
-            ' and a deleted row is not written back.
+            ' DoDelete sets this flag while it removes a row, so an end-edit raised by the removal
+            ' does not write the deleted row back.
             If pDelMode Then
                 pDelMode = False
             Else
@@ -164,9 +164,11 @@ Public Class 区分_frm
             myNo = Utility.S2NI(.Item(0, i).Value)
             mySQL = "DELETE FROM 区分 WHERE 項目='" & SqlStr(p項目) & "' AND 番号=" & myNo.ToString
             Call database.DoExe(mySQL)
-            ' Set before RemoveAt so that an end-edit raised during removal finds the flag set.
+            ' Set before RemoveAt so that an end-edit raised during removal finds the flag set, and
+            ' cleared after it, since a removal with no cell being edited raises none.
             pDelMode = True
             .Rows.RemoveAt(i)
+            pDelMode = False
         End With
     End Sub
     Private Sub KD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

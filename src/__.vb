@@ -129,7 +129,7 @@ Public Class 会社_frm
 
     Private Sub F11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnF10.Click
         Call Register()
-        Me.Close()
+        If Not CheckValue("名称") Then Me.Close()
     End Sub
 
     'フォームクロースド

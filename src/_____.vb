@@ -138,10 +138,12 @@ Public Class 商品別売上_frm
         Dim strSql As String
 
         ' The PIVOT IN list fixes the month columns to the twelve yyyymm keys of the chosen year.
-        ' The reader can therefore look each one up by name even when a month has no sales.
+        ' The reader can therefore look each one up by name even when a month has no sales. The
+        ' WHERE keeps the total to the same twelve months.
         strSql = "TRANSFORM SUM(売上.金額) AS t金額s " & _
                 " SELECT 売上.商品コード, Sum(売上.金額) AS t金額 " & _
                 " FROM(売上) " & _
+                " WHERE YEAR(納入日)*100+MONTH(納入日) BETWEEN " & (年 * 100 + 2) & " AND " & ((年 + 1) * 100 + 1) & _
                 " GROUP BY 売上.商品コード " & _
                 " ORDER BY 商品コード " & _
                 "PIVOT YEAR(納入日)*100+MONTH(納入日) IN (" & GetPivotStr() & ")"

@@ -277,7 +277,9 @@ Public Class 売上_frm
         Call Get年月度(S2NI(e得意先.Text), CalcDate(e納入日), nen, getu)
 
         ' The slip's saved lines are removed first (the loop writes each line shown again), so
-        ' a line left by 行削除 or moved up one 枝 is not summed by Update納入済 below.
+        ' a line left by 行削除 or moved up one 枝 is not summed by Update納入済 below. The 製番
+        ' they were counted in are recounted after the loop.
+        Dim saved As List(Of Integer) = Get製番()
         Dim cn As New OleDbConnection
         Dim cm As New OleDbCommand
         Call DbCn(cn, cm)
@@ -331,6 +333,9 @@ Public Class 売上_frm
             End If
 
         Next
+        For Each s As Integer In saved
+            Call Update納入済(s)
+        Next
 
         ' Remembered as the default date for the next new slip.
         p日付 = CalcDate(e納入日)
@@ -378,6 +383,32 @@ Public Class 売上_frm
         DoExe(strsql)   ' sqlコマンドを実行
 
     End Sub
+
+    '
+    '　＠　伝票の保存済み行の製番
+    '
+    Private Function Get製番() As List(Of Integer)
+        Dim lines As New List(Of Integer)
+        Dim cn As New OleDbConnection
+        Dim cm As New OleDbCommand
+
+        Call DbCn(cn, cm)
+
+        cm.CommandText = "SELECT 製番 FROM 売上 WHERE 伝票番号=?"
+        cm.Parameters.AddWithValue("@伝票番号", S2NI(e伝票番号.Text))
+        Dim dr As OleDbDataReader = cm.ExecuteReader()
+        Do While dr.Read()
+            lines.Add(GVI(dr("製番")))
+        Loop
+        dr.Close()
+
+        cm.Dispose()
+        cn.Close()
+        cn.Dispose()
+
+        Return lines
+
+    End Function
 
     '
     ' (機能）新しい納品書コードを取得する
@@ -446,9 +477,13 @@ Public Class 売上_frm
         '
 
         i = S2NI(e伝票番号.Text)
-        ' Deletes every line of the slip at once.
+        ' Deletes every line of the slip at once, then recounts the 製番 they were counted in.
+        Dim saved As List(Of Integer) = Get製番()
         strsql = "DELETE FROM 売上 WHERE 伝票番号=" & i.ToString
         DoExe(strsql)
+        For Each s As Integer In saved
+            Call Update納入済(s)
+        Next
         System.Threading.Thread.Sleep(500)
         Call clearDisplay()                                     ' データの表示
 

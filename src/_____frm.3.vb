@@ -87,7 +87,8 @@ Public Class マスター_frm
         Dim crntRow As Integer = List.CurrentCellAddress.Y
         Dim aCode As Integer = 0
 
-        ' The flag is consumed here, so exactly one save is skipped after a delete.
+        ' The flag is set only while DoDelete removes a row, so an end-edit raised by the removal
+        ' saves nothing.
         If pDelMode = True Then
             pDelMode = False
             Exit Sub
@@ -149,9 +150,11 @@ Public Class マスター_frm
         Dim delStr As String = "DELETE FROM " & pファイル & " WHERE コード=" & aCode.ToString
         DoExe(delStr)
         ' Set before RemoveAt so that a CellEndEdit raised while the row is removed makes Register
-        ' skip once instead of re-inserting the code just deleted.
+        ' skip once instead of re-inserting the code just deleted. Cleared after it, since a
+        ' removal with no cell being edited raises none.
         pDelMode = True
         List.Rows.RemoveAt(crntRow)
+        pDelMode = False
     End Sub
 
     Private Sub KD(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown

@@ -50,6 +50,10 @@ Module database
         da.SelectCommand = cmd
         da.Fill(ds)
         CnDataSetSQL = ds
+        da.Dispose()
+        cmd.Dispose()
+        cn.Close()
+        cn.Dispose()
 
     End Function
     Function Get機能(ByVal aCode As Integer) As String

@@ -83,6 +83,9 @@ Public Class EntryTests
         Assert.Equal("シャフト1", f.List(1, 0).Value)
         Assert.Equal("本", f.List(4, 0).Value)
         Assert.Equal("15,000", f.List(6, 0).Value)
+        Dim open As Integer = OpenOnDataFile()
+        TypeInGrid(f.List, 0, 0, "1")
+        Assert.Equal(open, OpenOnDataFile())
         f.List.RowCount += 1
         TypeInGrid(f.List, 0, 1, "2")
         f.List(3, 1).Value = "3"
@@ -105,6 +108,7 @@ Public Class EntryTests
         Reply("Confirm_frm", "Btn2")
         f.BtnF2.PerformClick()
         Assert.Equal(0L, Sql("SELECT COUNT(*) FROM 売上"))
+        Assert.Equal("0.0,0.0", Sql("SELECT group_concat(納入済) FROM 指図"))
         Assert.Equal({"行削除しますか？" & vbCr & "行削除後に保存して下さい。", "これ以上はありません。", "削除しますか？"}, Said)
     End Sub
 
@@ -133,6 +137,9 @@ Public Class EntryTests
         Assert.Equal("鈴木", f.s外注.Text)
         TypeInGrid(f.List, 0, 0, "1")
         Assert.Equal("シャフト1", f.List(1, 0).Value)
+        Dim open As Integer = OpenOnDataFile()
+        TypeInGrid(f.List, 0, 0, "1")
+        Assert.Equal(open, OpenOnDataFile())
         f.List(7, 0).Value = "2024/10/20"
         Sql("INSERT INTO 発注 (伝票番号, 枝, 受入済) VALUES (1, 1, 4)")
         f.BtnF10.PerformClick()
@@ -147,24 +154,36 @@ Public Class EntryTests
 
     <Fact>
     Public Sub ReceiptFillsFromThePurchaseLineAndSetsReceived()
-        Sql("INSERT INTO 発注 (伝票番号, 枝, 外注, 製番, 品名, 図番, 数量, 単位, 単価, 金額) VALUES (7, 2, 3, 1, 'メッキ', 'D-1', 10, 1, 200, 2000)")
+        Sql("INSERT INTO 発注 (伝票番号, 枝, 外注, 製番, 品名, 図番, 数量, 単位, 単価, 金額) VALUES (7, 1, 3, 1, 'ネジ', 'D-1', 10, 1, 200, 2000), (7, 2, 3, 1, 'メッキ', 'D-1', 10, 1, 200, 2000)")
+        Dim received As String = "SELECT group_concat(受入済) FROM 発注"
         Choose(OpenMenu().Btn受入)
         Dim f As 受入_frm = g受入
         f.e受入日.Text = "2024/10/25"
         f.e外注.Text = "3"
-        TypeInGrid(f.List, 0, 0, "7", "2")
+        TypeInGrid(f.List, 0, 0, "7", "x")
+        Assert.Null(f.List(3, 0).Value)
+        TypeInGrid(f.List, 1, 0, "2")
         Assert.Equal("メッキ", f.List(3, 0).Value)
         Assert.Equal("個", f.List(6, 0).Value)
         f.List(5, 0).Value = "6"
         f.BtnF10.PerformClick()
-        Assert.Equal(6.0, Sql("SELECT 受入済 FROM 発注"))
+        Assert.Equal("0.0,6.0", Sql(received))
         Assert.Equal(1L, Sql("SELECT COUNT(*) FROM 受入 WHERE 伝票番号=1 AND 発注伝票番号=7 AND 発注伝票枝=2 AND 品名='メッキ' AND 受入日='2024-10-25 00:00:00'"))
+        ' The saved line is pointed at order line 7-1: it keeps its values, and both lines are recounted.
         f.e伝票番号.Text = "1"
         Press(f.e伝票番号, Keys.Enter)
+        Dim open As Integer = OpenOnDataFile()
+        TypeInGrid(f.List, 1, 0, "1")
+        Assert.Equal(open, OpenOnDataFile())
         Assert.Equal("メッキ", f.List(3, 0).Value)
+        f.BtnF10.PerformClick()
+        Assert.Equal("6.0,0.0", Sql(received))
+        f.e伝票番号.Text = "1"
+        Press(f.e伝票番号, Keys.Enter)
         Reply("Confirm_frm", "Btn2")
         f.BtnF2.PerformClick()
         Assert.Equal(0L, Sql("SELECT COUNT(*) FROM 受入"))
+        Assert.Equal("0.0,0.0", Sql(received))
     End Sub
 
     <Fact>
@@ -217,7 +236,7 @@ Public Class EntryTests
         Next
         ' Slip 1's lines are 製番 1, 2, 3 and 発注 7-1, 7-1, 7-2 of 2, 4 and 6; slip 2 shares 製番 3 and 発注 7-2.
         Order(1, 10) : Order(2, 10) : Order(3, 10)
-        Sql("UPDATE 売上 SET 製番=枝, 数量=枝*2; UPDATE 受入 SET 発注伝票番号=7, 発注伝票枝=(枝+1)/2, 数量=枝*2; INSERT INTO 発注 (伝票番号, 枝) VALUES (7, 1), (7, 2); " &
+        Sql("UPDATE 売上 SET 製番=枝, 数量=枝*2; UPDATE 指図 SET 納入済=4 WHERE 製番=2; UPDATE 受入 SET 発注伝票番号=7, 発注伝票枝=(枝+1)/2, 数量=枝*2; INSERT INTO 発注 (伝票番号, 枝) VALUES (7, 1), (7, 2); " &
             "INSERT INTO 売上 (伝票番号, 枝, 製番, 品名, 数量) VALUES (2, 1, 3, 'D', 1); INSERT INTO 受入 (伝票番号, 枝, 発注伝票番号, 発注伝票枝, 品名, 数量) VALUES (2, 1, 7, 2, 'D', 1)")
         Dim m As menu_frm = OpenMenu()
         Choose(m.Btn売上)
@@ -227,11 +246,12 @@ Public Class EntryTests
         Choose(m.Btn受入)
         DeleteLine2AndSave(g受入.e伝票番号, g受入.List, g受入.BtnDel, g受入.BtnF10, 3)
         Assert.Equal("1A,2C|1A,2C|1A,2C", Sql("SELECT (SELECT group_concat(枝 || 品名) FROM 売上 WHERE 伝票番号=1) || '|' || (SELECT group_concat(枝 || 品名) FROM 発注 WHERE 伝票番号=1) || '|' || (SELECT group_concat(枝 || 品名) FROM 受入 WHERE 伝票番号=1)"))
-        ' Each line written counts its saved rows once (2, and 6 + 1), also when the slip is saved again.
-        Dim counts As String = "SELECT (SELECT group_concat(CAST(納入済 AS INTEGER)) FROM 指図 WHERE 製番<>2) || '|' || (SELECT group_concat(CAST(受入済 AS INTEGER)) FROM 発注 WHERE 伝票番号=7)"
-        Assert.Equal("2,7|2,7", Sql(counts))
+        ' Each line written counts its saved rows once (2, and 6 + 1), also when the slip is saved
+        ' again; the line deleted (製番 2) no longer counts.
+        Dim counts As String = "SELECT (SELECT group_concat(CAST(納入済 AS INTEGER)) FROM 指図) || '|' || (SELECT group_concat(CAST(受入済 AS INTEGER)) FROM 発注 WHERE 伝票番号=7)"
+        Assert.Equal("2,0,7|2,7", Sql(counts))
         g売上.BtnF10.PerformClick() : g受入.BtnF10.PerformClick()
-        Assert.Equal("2,7|2,7", Sql(counts))
+        Assert.Equal("2,0,7|2,7", Sql(counts))
     End Sub
 
     <Fact>

@@ -49,9 +49,11 @@ Public Class MasterTests
                               list.CurrentCell = list(0, 0)
                               Run(list, "OnClick", EventArgs.Empty)
                           End Sub)
+        Dim open As Integer = OpenOnDataFile()
         Press(f.eコード, Keys.F6)
         Assert.Equal("1", f.eコード.Text)
         Assert.Equal("山田工業", f.e名称.Text)
+        Assert.Equal(open, OpenOnDataFile())
 
         Reply("Confirm_frm", "Btn1")
         Press(f, Keys.F2)
@@ -114,6 +116,8 @@ Public Class MasterTests
         Reply("Confirm_frm", "Btn2")
         GridKey(f.List, Keys.F2)
         Assert.Equal("旋盤", Sql("SELECT group_concat(名称) FROM 機械"))
+        TypeInGrid(f.List, 1, 0, "ｾﾝ")
+        Assert.Equal("ｾﾝ", Sql("SELECT カナ FROM 機械"))
 
         Sql("INSERT INTO 機械 (コード, 名称) VALUES (5, 'NC')")
         GridKey(f.List, Keys.F9)
@@ -140,12 +144,13 @@ Public Class MasterTests
         Reply("Confirm_frm", "Btn2")
         f.List.CurrentCell = f.List(1, 0)
         GridKey(f.List, Keys.F2)
-        Assert.Equal("本,式,kg,ｾｯﾄ", Sql("SELECT group_concat(内容) FROM 区分 WHERE 項目='単位'"))
+        TypeInGrid(f.List, 1, 0, "ﾎﾝ")
+        Assert.Equal("ﾎﾝ,式,kg,ｾｯﾄ", Sql("SELECT group_concat(内容) FROM 区分 WHERE 項目='単位'"))
         Sql("UPDATE 区分 SET 内容='ケース' WHERE 項目='単位' AND 番号=5")
         GridKey(f.List, Keys.F9)
         Assert.Equal("ケース", f.List(1, 3).Value)
         Choose(m.Btn指図書)
-        Assert.Equal({"本", "式", "kg", "ケース"}, g指図書.c単位.Items.Cast(Of String)().ToArray())
+        Assert.Equal({"ﾎﾝ", "式", "kg", "ケース"}, g指図書.c単位.Items.Cast(Of String)().ToArray())
     End Sub
 
     <Fact>

@@ -40,6 +40,21 @@ Public MustInherit Class TestData
         End Using
     End Function
 
+    <Runtime.InteropServices.DllImport("libc")>
+    Private Shared Function readlink(ByVal path As String, ByVal buf As Byte(), ByVal size As IntPtr) As IntPtr
+    End Function
+
+    ''' <summary>The files this process holds open of the data file (an open connection holds three).</summary>
+    Protected Function OpenOnDataFile() As Integer
+        Dim n As Integer = 0
+        Dim buf(4095) As Byte
+        For Each fd As String In IO.Directory.GetFiles("/proc/self/fd")
+            Dim len As Integer = readlink(fd, buf, CType(buf.Length, IntPtr)).ToInt32()
+            If len > 0 AndAlso Text.Encoding.UTF8.GetString(buf, 0, len).StartsWith(IO.Path.Combine(Dir, "生産販売管理.MDB")) Then n += 1
+        Next
+        Return n
+    End Function
+
     ''' <summary>The menu as the start makes it.</summary>
     Protected Function OpenMenu() As menu_frm
         Dim app As New 生産販売管理.My.MyApplication
