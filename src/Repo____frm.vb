@@ -35,15 +35,15 @@ Public Class Repo請求書_frm
         Dim CnS As New OleDbConnection
         Dim CmS As New OleDbCommand
 
-        'Connection,Command設定
-        Call DbCn(CnS, CmS)
-
         ' When the user cancels the printer dialog nothing is queried or printed.
         If gPort = 1 Then
             If PrintSetting.ShowPrinterDialog() = False Then
                 Exit Sub
             End If
         End If
+
+        'Connection,Command設定
+        Call DbCn(CnS, CmS)
 
         StrSql = "SELECT 得意先, SUM(金額) AS t金額 " & _
                  " FROM  売上 INNER JOIN 得意先 ON 売上.得意先=得意先.コード" & _

@@ -107,16 +107,16 @@ Public Class 単価チェック_frm
     Private Sub BtnOK_Click(sender As System.Object, e As System.EventArgs) Handles BtnOK.Click
         Dim cn As New OleDbConnection
         Dim cm As New OleDbCommand
-        DbCn(cn, cm)
         Dim dr As OleDbDataReader
         Dim SQL As String
         Dim I As Integer = -1
-        ' A customer code of 0 is rejected before any connection is used for a query.
+        ' A customer code of 0 is rejected before any connection is opened.
         If S2NI(e得意先.Text) = 0 Then
             Alert("得意先が選択されていません。")
             eBoxFocus(e得意先)
             Exit Sub
         End If
+        DbCn(cn, cm)
         ' GROUP BY gives one row per distinct drawing number, name and unit price, so an item sold
         ' at two prices appears as two rows.
         SQL = "SELECT 図番,品名,単価 FROM 売上 " & _

@@ -29,12 +29,15 @@ Public Class 作業日報_frm
 
         rd = cm.ExecuteReader
 
-        ' When no order matches, the customer, product and drawing labels keep their previous
-        ' text.
+        ' When no order matches, the customer, product and drawing labels are cleared.
         If rd.Read() Then
             s得意先.Text = GetRyaku("得意先", GVI(rd("得意先")))
             s品名.Text = GF(rd("品名"))
             s図番.Text = GF(rd("図番"))
+        Else
+            s得意先.Text = ""
+            s品名.Text = ""
+            s図番.Text = ""
         End If
 
         rd.Close()

@@ -31,6 +31,10 @@ Public Class menu_frm
             gZeiOld = GVD(rs.Item("税率前"))
             gZeiNew = GVD(rs.Item("税率後"))
         End If
+        rs.Close()
+        cm.Dispose()
+        cn.Close()
+        cn.Dispose()
 
         ' Setting 2 picks the printer port: 0 gives port 1 and 1 gives port 2. Any other value
         ' leaves gPort as it was.
