@@ -213,7 +213,7 @@ Public Class 売上_frm
             ' Header fields come from the first line only, because Register writes the same 納入日
             ' and 得意先 to every line of a slip.
             If i = 0 Then
-                dispDate(dr("納入日"), e納入日)
+                LoadDate(dr("納入日"), e納入日)
                 e得意先.Text = GVI(dr("得意先"))
                 s得意先.Text = database.GetRyaku("得意先", S2NI(e得意先.Text))
             End If

@@ -110,6 +110,11 @@ Public Class EntryTests
         Assert.Equal(0L, Sql("SELECT COUNT(*) FROM 売上"))
         Assert.Equal("0.0,0.0", Sql("SELECT group_concat(納入済) FROM 指図"))
         Assert.Equal({"行削除しますか？" & vbCr & "行削除後に保存して下さい。", "これ以上はありません。", "削除しますか？"}, Said)
+        ' A slip whose rows hold no 納入日 is shown with the date box empty.
+        Sql("INSERT INTO 売上 (伝票番号, 枝, 得意先, 品名) VALUES (5, 1, 1, 'X')")
+        f.e伝票番号.Text = "5"
+        Press(f.e伝票番号, Keys.Enter)
+        Assert.Equal({"", "X"}, {f.e納入日.Text, f.List(1, 0).Value})
     End Sub
 
     <Fact>
