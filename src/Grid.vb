@@ -207,7 +207,7 @@ Module Grid
     End Sub
 
     ''' <summary>
-    ''' rIME 3 or any unlisted value leaves the grid's ImeMode unchanged.
+    ''' rIME ImeMode.Disable or any unlisted value leaves the grid's ImeMode unchanged.
     ''' </summary>
     Private Sub SetNewCell(ByVal x As Integer, ByVal y As Integer, ByVal aList As DataGridView)
 
@@ -217,14 +217,14 @@ Module Grid
         aList.Focus()
 
         Select Case DTLST(x).rIME
-            Case 2
+            Case ImeMode.Off
                 aList.ImeMode = ImeMode.Off
-            Case 3
-            Case 4
+            Case ImeMode.Disable
+            Case ImeMode.Hiragana
                 aList.ImeMode = ImeMode.Hiragana
-            Case 5
+            Case ImeMode.Katakana
                 aList.ImeMode = ImeMode.Katakana
-            Case 6
+            Case ImeMode.KatakanaHalf
                 aList.ImeMode = ImeMode.KatakanaHalf
         End Select
         If DTLST(x).rCT = "C" Then
@@ -239,14 +239,14 @@ Module Grid
             SetLBox(aList)
         Else
             Select Case DTLST(x).rIME
-                Case 2
+                Case ImeMode.Off
                     aList.ImeMode = ImeMode.Off
-                Case 3
-                Case 4
+                Case ImeMode.Disable
+                Case ImeMode.Hiragana
                     aList.ImeMode = ImeMode.Hiragana
-                Case 5
+                Case ImeMode.Katakana
                     aList.ImeMode = ImeMode.Katakana
-                Case 6
+                Case ImeMode.KatakanaHalf
                     aList.ImeMode = ImeMode.KatakanaHalf
             End Select
         End If

@@ -28,9 +28,9 @@ Public Class マスター_frm
 
         Dim rLST As DetailRecLST
         ' Column order fixes the indices used elsewhere: 0 code, 1 reading, 2 name.
-        rLST.rLbl = "番号" : rLST.rFmt = "###" : rLST.rWid = 60 : rLST.rAln = "R" : rLST.rStp = True : rLST.rCT = "T" : rLST.rIME = 2 : Call AddLst(rLST)
-        rLST.rLbl = "ﾌﾘｶﾞﾅ" : rLST.rFmt = "S" : rLST.rWid = 70 : rLST.rAln = "L" : rLST.rStp = True : rLST.rCT = "T" : rLST.rIME = 6 : Call AddLst(rLST)
-        rLST.rLbl = "名称" : rLST.rFmt = "S" : rLST.rWid = 300 : rLST.rAln = "L" : rLST.rStp = True : rLST.rCT = "T" : rLST.rIME = 4 : Call AddLst(rLST)
+        rLST.rLbl = "番号" : rLST.rFmt = "###" : rLST.rWid = 60 : rLST.rAln = "R" : rLST.rStp = True : rLST.rCT = "T" : rLST.rIME = ImeMode.Off : Call AddLst(rLST)
+        rLST.rLbl = "ﾌﾘｶﾞﾅ" : rLST.rFmt = "S" : rLST.rWid = 70 : rLST.rAln = "L" : rLST.rStp = True : rLST.rCT = "T" : rLST.rIME = ImeMode.KatakanaHalf : Call AddLst(rLST)
+        rLST.rLbl = "名称" : rLST.rFmt = "S" : rLST.rWid = 300 : rLST.rAln = "L" : rLST.rStp = True : rLST.rCT = "T" : rLST.rIME = ImeMode.Hiragana : Call AddLst(rLST)
         Call LSTMakeHeader(Me, List)
 
         List.AlternatingRowsDefaultCellStyle.BackColor = Color.AntiqueWhite

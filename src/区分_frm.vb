@@ -34,11 +34,11 @@ Public Class 区分_frm
         With vRec
 
             .rLbl = "番号" : .rFmt = "###"
-            .rWid = 60 : .rAln = "R" : .rStp = True : .rCT = "T" : .rIME = ModIme.MS_OFF
+            .rWid = 60 : .rAln = "R" : .rStp = True : .rCT = "T" : .rIME = ImeMode.Off
             Grid.AddLst(vRec)
 
             .rLbl = "内容" : .rFmt = "S"
-            .rWid = 300 : .rAln = "L" : .rStp = True : .rCT = "T" : .rIME = ModIme.MS_ON_ひらがな
+            .rWid = 300 : .rAln = "L" : .rStp = True : .rCT = "T" : .rIME = ImeMode.Hiragana
             Grid.AddLst(vRec)
         End With
         Grid.LSTMakeHeader(Me, List)

@@ -16,32 +16,32 @@ Public Class 受入_frm
 
         ' Display and Register read the grid by column index 0 to 8 in this order. Adding or
         ' moving a column shifts every index.
-        lst.rLbl = "発注No" : lst.rFmt = "#####" : lst.rWid = 70 : lst.rAln = "R" : lst.rStp = True : lst.rCT = "T" : lst.rIME = 2
+        lst.rLbl = "発注No" : lst.rFmt = "#####" : lst.rWid = 70 : lst.rAln = "R" : lst.rStp = True : lst.rCT = "T" : lst.rIME = ImeMode.Off
         Grid.AddLst(lst)
 
         ' This unlabeled column holds 発注伝票枝. Register reads it as the order branch.
-        lst.rLbl = "" : lst.rFmt = "#####" : lst.rWid = 20 : lst.rAln = "R" : lst.rStp = True : lst.rCT = "T" : lst.rIME = 2
+        lst.rLbl = "" : lst.rFmt = "#####" : lst.rWid = 20 : lst.rAln = "R" : lst.rStp = True : lst.rCT = "T" : lst.rIME = ImeMode.Off
         Grid.AddLst(lst)
 
-        lst.rLbl = "製番" : lst.rFmt = "#####" : lst.rWid = 70 : lst.rAln = "R" : lst.rStp = True : lst.rCT = "T" : lst.rIME = 2
+        lst.rLbl = "製番" : lst.rFmt = "#####" : lst.rWid = 70 : lst.rAln = "R" : lst.rStp = True : lst.rCT = "T" : lst.rIME = ImeMode.Off
         Grid.AddLst(lst)
 
-        lst.rLbl = "品名" : lst.rFmt = "S" : lst.rWid = 220 : lst.rAln = "L" : lst.rStp = True : lst.rCT = "T" : lst.rIME = 4
+        lst.rLbl = "品名" : lst.rFmt = "S" : lst.rWid = 220 : lst.rAln = "L" : lst.rStp = True : lst.rCT = "T" : lst.rIME = ImeMode.Hiragana
         Grid.AddLst(lst)
 
-        lst.rLbl = "図番" : lst.rFmt = "S" : lst.rWid = 220 : lst.rAln = "L" : lst.rStp = True : lst.rCT = "T" : lst.rIME = 2
+        lst.rLbl = "図番" : lst.rFmt = "S" : lst.rWid = 220 : lst.rAln = "L" : lst.rStp = True : lst.rCT = "T" : lst.rIME = ImeMode.Off
         Grid.AddLst(lst)
 
-        lst.rLbl = "数量" : lst.rFmt = "####" : lst.rWid = 70 : lst.rAln = "R" : lst.rStp = True : lst.rCT = "T" : lst.rIME = 2
+        lst.rLbl = "数量" : lst.rFmt = "####" : lst.rWid = 70 : lst.rAln = "R" : lst.rStp = True : lst.rCT = "T" : lst.rIME = ImeMode.Off
         Grid.AddLst(lst)
 
-        lst.rLbl = "単位" : lst.rFmt = "@単位" : lst.rWid = 60 : lst.rAln = "L" : lst.rStp = True : lst.rCT = "C" : lst.rIME = 2
+        lst.rLbl = "単位" : lst.rFmt = "@単位" : lst.rWid = 60 : lst.rAln = "L" : lst.rStp = True : lst.rCT = "C" : lst.rIME = ImeMode.Off
         Grid.AddLst(lst)
 
-        lst.rLbl = "単価" : lst.rFmt = "#,###" : lst.rWid = 90 : lst.rAln = "R" : lst.rStp = True : lst.rCT = "T" : lst.rIME = 2
+        lst.rLbl = "単価" : lst.rFmt = "#,###" : lst.rWid = 90 : lst.rAln = "R" : lst.rStp = True : lst.rCT = "T" : lst.rIME = ImeMode.Off
         Grid.AddLst(lst)
 
-        lst.rLbl = "金額" : lst.rFmt = "#,###" : lst.rWid = 90 : lst.rAln = "R" : lst.rStp = False : lst.rCT = "T" : lst.rIME = 2
+        lst.rLbl = "金額" : lst.rFmt = "#,###" : lst.rWid = 90 : lst.rAln = "R" : lst.rStp = False : lst.rCT = "T" : lst.rIME = ImeMode.Off
         Grid.AddLst(lst)
 
         Grid.LSTMakeHeader(Me, List)

@@ -26,25 +26,25 @@ Public Class 売上_frm
         ' moving a column means changing both.
         Dim s As Grid.DetailRecLST
         ' 製番
-        s.rLbl = "製番" : s.rFmt = "#####" : s.rWid = 70 : s.rAln = "R" : s.rStp = True : s.rCT = "T" : s.rIME = 2
+        s.rLbl = "製番" : s.rFmt = "#####" : s.rWid = 70 : s.rAln = "R" : s.rStp = True : s.rCT = "T" : s.rIME = ImeMode.Off
         Grid.AddLst(s)
         ' 品名                              '2014/09/05 名前変更
-        s.rLbl = "品名" : s.rFmt = "S" : s.rWid = 220 : s.rAln = "L" : s.rStp = True : s.rCT = "T" : s.rIME = 4
+        s.rLbl = "品名" : s.rFmt = "S" : s.rWid = 220 : s.rAln = "L" : s.rStp = True : s.rCT = "T" : s.rIME = ImeMode.Hiragana
         Grid.AddLst(s)
         ' 図番                              '2014/09/05 名前変更
-        s.rLbl = "図番" : s.rFmt = "S" : s.rWid = 220 : s.rAln = "L" : s.rStp = True : s.rCT = "T" : s.rIME = 2
+        s.rLbl = "図番" : s.rFmt = "S" : s.rWid = 220 : s.rAln = "L" : s.rStp = True : s.rCT = "T" : s.rIME = ImeMode.Off
         Grid.AddLst(s)
         ' 数量
-        s.rLbl = "数量" : s.rFmt = "####" : s.rWid = 70 : s.rAln = "R" : s.rStp = True : s.rCT = "T" : s.rIME = 2
+        s.rLbl = "数量" : s.rFmt = "####" : s.rWid = 70 : s.rAln = "R" : s.rStp = True : s.rCT = "T" : s.rIME = ImeMode.Off
         Grid.AddLst(s)
         ' 単位
-        s.rLbl = "単位" : s.rFmt = "@単位" : s.rWid = 60 : s.rAln = "L" : s.rStp = True : s.rCT = "C" : s.rIME = 2
+        s.rLbl = "単位" : s.rFmt = "@単位" : s.rWid = 60 : s.rAln = "L" : s.rStp = True : s.rCT = "C" : s.rIME = ImeMode.Off
         Grid.AddLst(s)
         ' 単価
-        s.rLbl = "単価" : s.rFmt = "#,###" : s.rWid = 90 : s.rAln = "R" : s.rStp = True : s.rCT = "T" : s.rIME = 2
+        s.rLbl = "単価" : s.rFmt = "#,###" : s.rWid = 90 : s.rAln = "R" : s.rStp = True : s.rCT = "T" : s.rIME = ImeMode.Off
         Grid.AddLst(s)
         ' 金額
-        s.rLbl = "金額" : s.rFmt = "#,###" : s.rWid = 90 : s.rAln = "R" : s.rStp = False : s.rCT = "T" : s.rIME = 2
+        s.rLbl = "金額" : s.rFmt = "#,###" : s.rWid = 90 : s.rAln = "R" : s.rStp = False : s.rCT = "T" : s.rIME = ImeMode.Off
         Grid.AddLst(s)
 
         Grid.LSTMakeHeader(Me, List)

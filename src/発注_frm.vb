@@ -21,7 +21,7 @@ Public Class 発注_frm
             .rAln = "R"
             .rStp = True
             .rCT = "T"
-            .rIME = CInt(IME_MODE.Off)
+            .rIME = ImeMode.Off
             Grid.AddLst(rec)
 
             .rLbl = "品名"
@@ -30,7 +30,7 @@ Public Class 発注_frm
             .rAln = "L"
             .rStp = True
             .rCT = "T"
-            .rIME = CInt(IME_MODE.Hiragana)
+            .rIME = ImeMode.Hiragana
             Grid.AddLst(rec)
 
             .rLbl = "図番"
@@ -39,7 +39,7 @@ Public Class 発注_frm
             .rAln = "L"
             .rStp = True
             .rCT = "T"
-            .rIME = CInt(IME_MODE.Off)
+            .rIME = ImeMode.Off
             Grid.AddLst(rec)
 
             .rLbl = "数量"
@@ -48,7 +48,7 @@ Public Class 発注_frm
             .rAln = "R"
             .rStp = True
             .rCT = "T"
-            .rIME = CInt(IME_MODE.Off)
+            .rIME = ImeMode.Off
             Grid.AddLst(rec)
 
             .rLbl = "単位"
@@ -57,7 +57,7 @@ Public Class 発注_frm
             .rAln = "L"
             .rStp = True
             .rCT = "C"
-            .rIME = CInt(IME_MODE.Off)
+            .rIME = ImeMode.Off
             Grid.AddLst(rec)
 
             .rLbl = "単価"
@@ -66,7 +66,7 @@ Public Class 発注_frm
             .rAln = "R"
             .rStp = True
             .rCT = "T"
-            .rIME = CInt(IME_MODE.Off)
+            .rIME = ImeMode.Off
             Grid.AddLst(rec)
 
             .rLbl = "金額"
@@ -76,7 +76,7 @@ Public Class 発注_frm
             ' 金額 is the only column with rStp False.
             .rStp = False
             .rCT = "T"
-            .rIME = CInt(IME_MODE.Off)
+            .rIME = ImeMode.Off
             Grid.AddLst(rec)
 
             .rLbl = "納期"
@@ -85,7 +85,7 @@ Public Class 発注_frm
             .rAln = "C"
             .rStp = True
             .rCT = "T"
-            .rIME = CInt(IME_MODE.Off)
+            .rIME = ImeMode.Off
             Grid.AddLst(rec)
         End With
         Grid.LSTMakeHeader(Me, List)
