@@ -47,7 +47,7 @@ Public Class Repo発注一覧_frm
     End Sub
 
 
-    Private Sub e仕入先_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles e外注.KeyDown
+    Private Sub e外注_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles e外注.KeyDown
 
         Select Case e.KeyCode
             Case Keys.F6

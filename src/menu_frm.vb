@@ -209,10 +209,7 @@ Public Class menu_frm
         g得意先.BringToFront()
     End Sub
 
-    ''' <summary>
-    ''' The handler's name does not match its button. It is wired to Btn外注先.
-    ''' </summary>
-    Private Sub Btn仕入先_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn外注先.Click
+    Private Sub Btn外注先_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn外注先.Click
         If g外注 Is Nothing Then
             g外注 = New 外注_frm
             g外注.Init()

@@ -127,7 +127,7 @@ Public Class 会社_frm
         End Select
     End Sub
 
-    Private Sub F11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnF10.Click
+    Private Sub F10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnF10.Click
         Call Register()
         If Not CheckValue("名称") Then Me.Close()
     End Sub

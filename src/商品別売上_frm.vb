@@ -279,7 +279,7 @@ Public Class 商品別売上_frm
         Return (strWork)
     End Function
 
-    Private Sub Brnエクセル_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnエクセル.Click
+    Private Sub Btnエクセル_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnエクセル.Click
         MakeClipBoard(List)
     End Sub
 End Class

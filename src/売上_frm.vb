@@ -109,7 +109,7 @@ Public Class 売上_frm
 
     End Sub
 
-    Private Sub e受注日_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles e納入日.LostFocus
+    Private Sub e納入日_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles e納入日.LostFocus
         Dim dt As Date
 
         '

@@ -31,7 +31,7 @@ Public Class 指図書_frm
     End Sub
 
 #Region "イベント"
-    Private Sub e伝票番号_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles e製番.KeyDown
+    Private Sub e製番_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles e製番.KeyDown
         Select Case e.KeyCode
             Case Keys.F6
                 Call DoHelp("伝票番号")
@@ -43,7 +43,7 @@ Public Class 指図書_frm
     ''' <summary>
     ''' Rewrites whatever was typed as a full date when the box loses focus.
     ''' </summary>
-    Private Sub e日付_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles e受注日.LostFocus
+    Private Sub e受注日_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles e受注日.LostFocus
         Dim d As Date = CalcDate(e受注日)      '入力された日付を西暦で返す
         Call dispDate(d, e受注日)               '日付をセットする
     End Sub
