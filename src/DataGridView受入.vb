@@ -13,7 +13,7 @@ Public Class DataGridView受入
         y = Me.CurrentCellAddress.Y
 
         If (keyData And Keys.KeyCode) = Keys.F6 Then
-            If x = &H1 Then
+            If x = 1 Then
 
             End If
             Exit Function

@@ -1,11 +1,11 @@
 Public Class DataGridView売上
     Inherits DataGridViewMono
     Protected Overrides Function ProcessDialogKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
-        Dim Xretu As Integer = Me.CurrentCellAddress.X
-        Dim Yretu As Integer = Me.CurrentCellAddress.Y
+        Dim x As Integer = Me.CurrentCellAddress.X
+        Dim y As Integer = Me.CurrentCellAddress.Y
         Select Case (keyData And Keys.KeyCode)
-            Case Is = Keys.F6
-                If Xretu = 1 Then
+            Case Keys.F6
+                If x = 1 Then
                 End If
             Case Else
         End Select
@@ -15,8 +15,8 @@ Public Class DataGridView売上
         Return False
     End Function
     Protected Overrides Function ProcessDataGridViewKey(ByVal e As System.Windows.Forms.KeyEventArgs) As Boolean
-        Dim Xretu As Integer = Me.CurrentCellAddress.X
-        Dim Yretu As Integer = Me.CurrentCellAddress.Y
+        Dim x As Integer = Me.CurrentCellAddress.X
+        Dim y As Integer = Me.CurrentCellAddress.Y
         ' Commit the cell being edited so the values read below include the typed text.
         Me.EndEdit()
         Grid.SaveList(Me)
@@ -28,28 +28,28 @@ Public Class DataGridView売上
             Case Keys.Left
                 Grid.LstMoveLeft(Me)
             Case Keys.Right, Keys.Enter
-                Select Case Xretu
+                Select Case x
                     Case 0
-                        DispFrom指図(Yretu)
+                        DispFrom指図(y)
                     Case 3, 5
-                        Dim suryou As Decimal = Utility.S2ND(Me(3, Yretu).Value)
-                        Dim tanka As Decimal = Utility.S2ND(Me(5, Yretu).Value)
+                        Dim suryou As Decimal = Utility.S2ND(Me(3, y).Value)
+                        Dim tanka As Decimal = Utility.S2ND(Me(5, y).Value)
                         Dim kingaku As Decimal = suryou * tanka
                         ' Amount is quantity times unit price, e.g. 3 × 1,250 gives "3,750";
                         ' "#,##0" shows zero as "0".
-                        Me(6, Yretu).Value = CStr(kingaku.ToString("#,##0"))
+                        Me(6, y).Value = kingaku.ToString("#,##0")
                     Case 4
                         ' With both drawing number and unit empty, focus returns to column 2
                         ' instead of moving right.
-                        If Me(2, Yretu).Value = "" And Me(4, Yretu).Value = "" Then
-                            Me.CurrentCell = Me(2, Yretu)
+                        If Me(2, y).Value = "" And Me(4, y).Value = "" Then
+                            Me.CurrentCell = Me(2, y)
                             Me.Focus()
                             Exit Function
                         End If
                     Case 7
                         ' On the last row the cursor stays in the final column instead of moving
                         ' on.
-                        If Yretu = Me.RowCount - 1 Then
+                        If y = Me.RowCount - 1 Then
                             Utility.gIgnoreKD = True
                             Exit Function
                         End If
@@ -75,8 +75,8 @@ Public Class DataGridView売上
             Me(3, y).Value = Utility.GVD(dbrd.Item("数量"))
             Me(4, y).Value = Utility.GetCombo("単位", Utility.GVI(dbrd.Item("単位")))
             ' "#,###" turns zero into an empty string, so a zero price or amount shows blank.
-            Me(5, y).Value = CStr(Utility.GVD(dbrd.Item("単価")).ToString("#,###"))
-            Me(6, y).Value = CStr(Utility.GVD(dbrd.Item("金額")).ToString("#,###"))
+            Me(5, y).Value = Utility.GVD(dbrd.Item("単価")).ToString("#,###")
+            Me(6, y).Value = Utility.GVD(dbrd.Item("金額")).ToString("#,###")
         End If
         dbrd.Close()
         dbcm.Dispose()

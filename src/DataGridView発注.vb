@@ -1,12 +1,12 @@
 Public Class DataGridView発注
     Inherits DataGridViewMono
     Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
-        Dim s, C As Integer
-        s = Me.CurrentCellAddress.X
-        C = Me.CurrentCellAddress.Y
+        Dim x, y As Integer
+        x = Me.CurrentCellAddress.X
+        y = Me.CurrentCellAddress.Y
 
         If (keyData And Keys.KeyCode) = Keys.F6 Then
-            If s = 1 Then
+            If x = 1 Then
             End If
         End If
         Select Case keyData And Keys.KeyCode

@@ -67,9 +67,9 @@ Public Class Help_frm
     End Sub
 
     Private Sub Decide()
-        Dim aRow As Long = List.CurrentCellAddress.Y
+        Dim aRow As Integer = List.CurrentCellAddress.Y
         If aRow < 0 Then Exit Sub
-        Dim aValue As String = CStr(List.Rows(CInt(aRow)).Cells(0).Value)
+        Dim aValue As String = CStr(List.Rows(aRow).Cells(0).Value)
         receiveFlg = True
         receiveValue = aValue
         Me.Close()

@@ -208,12 +208,12 @@ Public Class Repo受注一覧_frm
     End Sub
     Private Sub List_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles List.DoubleClick
         ' Y is -1 when there is no current cell, for example when the list is empty.
-        Dim Z As Integer = CInt(List.CurrentCellAddress.Y)
-        If Z < 0 Then Exit Sub
-        Dim C As Integer = CInt(List.Item(0, Z).Value)
+        Dim y As Integer = List.CurrentCellAddress.Y
+        If y < 0 Then Exit Sub
+        Dim a製番 As Integer = CInt(List.Item(0, y).Value)
 
         指図書_frm.Init()
-        指図書_frm.DispEX(C)
+        指図書_frm.DispEX(a製番)
         指図書_frm.Show()
     End Sub
 

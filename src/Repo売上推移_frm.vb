@@ -46,9 +46,7 @@ Public Class Repo売上推移_frm
         Dim r As Integer
         Dim sqlWhere As String
         Dim sql As String
-        Dim t売上 As Decimal
         Dim a売上 As Decimal
-        Dim v As Object
         Dim d As Integer
         Dim a As Integer
 

@@ -200,7 +200,7 @@ Public Class Repo請求書_frm
             Exit Sub
         End If
 
-        If e.KeyChar = Chr(&HD) Then
+        If e.KeyChar = Chr(13) Then
             e.Handled = True
             SendKeys.Send("{TAB}")
             Exit Sub

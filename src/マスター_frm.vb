@@ -220,7 +220,7 @@ Public Class DataGridViewマスター
         ' does.
         Dim kc As Keys = keyData And Keys.KeyCode
         If kc >= Keys.F1 AndAlso kc <= Keys.F12 Then
-            CType(FindForm(), マスター_frm).DoFKeyEX(keyData And &HFFFF)
+            CType(FindForm(), マスター_frm).DoFKeyEX(keyData And Keys.KeyCode)
         End If
         Return False
     End Function

@@ -66,9 +66,6 @@ Public Class 区分_frm
         Dim vRowIndex As Integer
         ' Starts at -1 so the first record fills row 0; each record grows the grid by one row.
         vRowIndex = -1
-        Dim ILen As Integer
-        Dim s As String
-        s = ""
         List.Rows.Clear()
         '
         mySQL = "SELECT 番号,内容 FROM 区分 " _
@@ -199,9 +196,8 @@ Public Class 区分_frm
         End If
     End Sub
     Private Sub DoFKey(ByVal e As Integer)
-        ' These equal Keys.F2 and Keys.F9, so keyboard and button paths share one switch.
-        Const cF2 As Integer = 113      '行削除
-        Const cF9 As Integer = 120     'ページャー再表示
+        Const cF2 As Integer = Keys.F2     '行削除
+        Const cF9 As Integer = Keys.F9    'ページャー再表示
         Select Case e
             Case cF2 : DoDelete()
             Case cF9 : Display()
@@ -210,11 +206,11 @@ Public Class 区分_frm
     End Sub
 
     Private Sub F2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnF2.Click
-        DoFKey(113)
+        DoFKey(Keys.F2)
     End Sub
 
     Private Sub F9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnF9.Click
-        DoFKey(120)
+        DoFKey(Keys.F9)
     End Sub
 
     Public Sub DoFKeyEX(ByVal e As Integer)
@@ -235,8 +231,8 @@ Public Class DataGridView区分
     End Function
     Protected Overrides Function ProcessDataGridViewKey(ByVal e As System.Windows.Forms.KeyEventArgs) As Boolean
         Dim myRow As Integer, myCol As Integer, RetFlg As Boolean
-        myRow = Me.CurrentCellAddress.X
-        myCol = Me.CurrentCellAddress.Y
+        myCol = Me.CurrentCellAddress.X
+        myRow = Me.CurrentCellAddress.Y
         ' Committing the edit first raises CellEndEdit, so the cell is saved before the cursor
         ' moves.
         Me.EndEdit()
@@ -250,7 +246,7 @@ Public Class DataGridView区分
             Case Keys.Left   '←
                 Grid.LstMoveLeft(Me)
             Case Keys.Right, Keys.Enter      '→ & Enter
-                myCol = myRow
+                myRow = myCol
                 Grid.LstMoveRight(Me)
         End Select
         Return RetFlg
