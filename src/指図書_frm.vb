@@ -57,7 +57,7 @@ Public Class 指図書_frm
         End Select
     End Sub
 
-    Private Sub e納期_KeyDown(ByVal sender As Object, ByVal e As EventArgs) Handles e納期.LostFocus
+    Private Sub e納期_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles e納期.LostFocus
         Dim d As Date = CalcDate(e納期)      '入力された日付を西暦で返す
         Call dispDate(d, e納期)               '日付をセットする
     End Sub
