@@ -33,6 +33,13 @@ Public Class DataGridViewMono
         MyBase.OnColumnAdded(e)
     End Sub
 
+    ''' <summary>A removed row at or above the current cell leaves Mono's CurrentCellAddress one row
+    ''' past the current cell; .NET's follows the cell.</summary>
+    Protected Overrides Sub OnRowsRemoved(ByVal e As DataGridViewRowsRemovedEventArgs)
+        If CurrentCell IsNot Nothing Then CurrentCell = CurrentCell
+        MyBase.OnRowsRemoved(e)
+    End Sub
+
     Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
         If Not IsCurrentCellInEditMode Then MyBase.OnKeyDown(e)
     End Sub

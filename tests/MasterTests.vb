@@ -131,6 +131,11 @@ Public Class MasterTests
         f.List.DrawToBitmap(New Drawing.Bitmap(f.List.Width, f.List.Height), New Drawing.Rectangle(0, 0, f.List.Width, f.List.Height))
         TypeInGrid(f.List, 0, 1, "1", "ｻﾄｳ", "佐藤")
         Assert.Equal("鈴木,佐藤", Sql("SELECT group_concat(名称) FROM 作業者"))
+        f.List.CurrentCell = f.List(0, 1)
+        Reply("Confirm_frm", "Btn2")
+        PressInGrid(f.List, Keys.F2)
+        Assert.Equal("鈴木", Sql("SELECT group_concat(名称) FROM 作業者"))
+        Assert.Equal(1, f.List.NewRowIndex)
         Assert.Equal("旋盤,NC", Sql("SELECT group_concat(名称) FROM 機械"))
     End Sub
 
@@ -151,6 +156,11 @@ Public Class MasterTests
         Assert.Equal("ケース", f.List(1, 3).Value)
         Choose(m.Btn指図書)
         Assert.Equal({"ﾎﾝ", "式", "kg", "ケース"}, g指図書.c単位.Items.Cast(Of String)().ToArray())
+        f.List.CurrentCell = f.List(0, 3)
+        Reply("Confirm_frm", "Btn2")
+        PressInGrid(f.List, Keys.F2)
+        Assert.Equal("ﾎﾝ,式,kg", Sql("SELECT group_concat(内容) FROM 区分 WHERE 項目='単位'"))
+        Assert.Equal(3, f.List.NewRowIndex)
     End Sub
 
     <Fact>

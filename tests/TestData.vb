@@ -92,6 +92,13 @@ Public MustInherit Class TestData
         Run(list, "ProcessCmdKey", New Message(), aKey)
     End Sub
 
+    ''' <summary>A key pressed in a grid as the message loop hands it on: PreProcessMessage, then, where
+    ''' that does not take it, the grid's own WM_KEYDOWN (OnKeyDown).</summary>
+    Protected Shared Sub PressInGrid(ByVal list As DataGridView, ByVal aKey As Keys)
+        Dim msg As Message = Message.Create(list.Handle, &H100, New IntPtr(aKey), IntPtr.Zero)
+        If Not list.PreProcessMessage(msg) Then Run(list, "WndProc", msg)
+    End Sub
+
     ''' <summary>A key pressed on aControl (with KeyPreview, the form sees it first).</summary>
     Protected Shared Sub Press(ByVal aControl As Control, ByVal aKey As Keys)
         Dim f As Form = aControl.FindForm()
